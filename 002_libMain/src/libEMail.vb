@@ -1,0 +1,36 @@
+Imports System.Web.Mail
+
+Public Class libEmail
+    ''' <summary>
+    ''' Returns True once Send returns and False on any exception, which is swallowed; the body is
+    ''' sent as HTML.
+    ''' </summary>
+    Public Shared Function sendMessage(ByVal strFrom As String, ByVal strTo As String, ByVal strSubject As String, ByVal strBody As String) As Boolean
+        Try
+            Dim link As New MailMessage
+
+            'SMTP Server
+            Dim svr As String = "smtp.example"
+
+            link.From = strFrom
+            link.To = strTo
+            link.Body = strBody
+            link.BodyFormat = MailFormat.Html
+            link.Subject = strSubject
+            ' CDO values: sendusing 2 sends through a network SMTP server, and smtpauthenticate 1
+            ' selects basic authentication.
+            link.Fields("http://schemas.microsoft.com/cdo/configuration/sendusing") = 2
+            link.Fields("http://schemas.microsoft.com/cdo/configuration/smtpserver") = "smtp.example"
+            link.Fields("http://schemas.microsoft.com/cdo/configuration/smtpauthenticate") = 1
+            link.Fields("http://schemas.microsoft.com/cdo/configuration/sendusername") = "YOUR_SMTP_USERNAME"
+            link.Fields("http://schemas.microsoft.com/cdo/configuration/sendpassword") = "YOUR_SMTP_PASSWORD"
+
+            SmtpMail.SmtpServer = svr
+            SmtpMail.Send(link)
+            Dim boSendMail As Boolean = True
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+End Class

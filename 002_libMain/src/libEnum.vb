@@ -1,0 +1,10 @@
+Public Class libEnum
+    ''' <summary>
+    ''' Stored as a Byte: True is 1 and False is 0, the same value written as CByte(0) in the
+    ''' Deleted filters.
+    ''' </summary>
+    Public Enum CMSBoolean As Byte
+        [True] = 1
+        [False] = 0
+    End Enum
+End Class
