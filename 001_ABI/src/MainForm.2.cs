@@ -335,7 +335,7 @@ namespace ABI
 						{
 							System.Text.StringBuilder xmlResults = new System.Text.StringBuilder();
 							xmlResults.Append("<loginResults>");
-							xmlResults.Append("<member valid='false'");
+							xmlResults.Append("<member valid='false' ");
 							xmlResults.Append("msg='Please check your info and try again." +
 								"\n\n\nIf you still cannot login, your membership may have " +
 								"lapsed.  Please contact ABI for assistance\n(555)" +

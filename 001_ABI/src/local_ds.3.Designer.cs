@@ -2,16 +2,11 @@ namespace ABI {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    [global::System.Serializable()]
-    [global::System.ComponentModel.ToolboxItem(true)]
-    [global::System.Diagnostics.DebuggerStepThroughAttribute()]
-    [global::System.ComponentModel.DesignerCategoryAttribute("code")]
     public partial class local_ds : global::System.Data.DataSet {
 
         /// <summary>
         ///Represents the strongly named DataTable class.
         ///</summary>
-        [global::System.Diagnostics.DebuggerStepThroughAttribute()]
         public partial class Comm_By_StateDataTable : global::System.Data.DataTable, global::System.Collections.IEnumerable {
 
             private void InitClass() {

@@ -148,7 +148,6 @@ namespace ABI {
         /// <summary>
         ///Represents strongly named DataRow class.
         ///</summary>
-        [global::System.Diagnostics.DebuggerStepThrough()]
         public partial class ABI_COMMITTEESRow : global::System.Data.DataRow {
             
             private ABI_COMMITTEESDataTable tableABI_COMMITTEES;
