@@ -128,6 +128,8 @@ namespace System.Data.OleDb
 				object value = p.Value;
 				if (value is bool)
 					value = (bool)value ? 1 : 0;
+				if (value is DateTime)
+					value = ((DateTime)value).ToString("yyyy-MM-dd HH:mm:ss");
 				cmd.Parameters.Add(new SqliteParameter { Value = value ?? DBNull.Value });
 			}
 			return cmd;
@@ -156,7 +158,7 @@ namespace System.Data.OleDb
 		}
 
 		public override DbType DbType { get; set; }
-		public override ParameterDirection Direction { get; set; }
+		public override ParameterDirection Direction { get; set; } = ParameterDirection.Input;
 		public override bool IsNullable { get; set; }
 		public override string ParameterName { get; set; }
 		public override int Size { get; set; }

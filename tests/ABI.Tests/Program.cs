@@ -2,14 +2,17 @@ using System;
 using System.Diagnostics;
 using System.IO;
 using System.Reflection;
+using System.Text.RegularExpressions;
+using System.Windows.Forms;
 using AxShockwaveFlashObjects;
 using Mono.Data.Sqlite;
 
 namespace ABI.Tests
 {
 	/// <summary>
-	/// Runs the directory program in a folder of its own, as its Main does but without the message
-	/// loop, and sends each command line ("3 ID#pw") through the Flash control's FSCommand event.
+	/// Runs the directory program in a folder of its own, as its Main does, and once its window shows
+	/// sends each command line ("3 ID#pw") through the Flash control's FSCommand event, with a line
+	/// "--" after each.
 	/// The program finds its database beside its executable, so each run is a process started from
 	/// a copy of the program's folder; what the form sets comes back as "name = value" lines.
 	/// </summary>
@@ -21,14 +24,21 @@ namespace ABI.Tests
 			MainForm form = new MainForm();
 			object flash = typeof(MainForm).GetField("FlashUI", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(form);
 			Delegate fsCommand = (Delegate)typeof(AxShockwaveFlash).GetField("FSCommand", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(flash);
-			foreach (string line in lines)
+			form.Shown += delegate
 			{
-				int space = line.IndexOf(' ');
-				string command = space < 0 ? line : line.Substring(0, space);
-				string args = space < 0 ? "" : line.Substring(space + 1);
-				fsCommand.DynamicInvoke(flash, new _IShockwaveFlashEvents_FSCommandEvent(command, args));
-			}
-			Console.WriteLine("end of commands");
+				form.BeginInvoke(new MethodInvoker(delegate
+				{
+					foreach (string line in lines)
+					{
+						int space = line.IndexOf(' ');
+						string command = space < 0 ? line : line.Substring(0, space);
+						string args = space < 0 ? "" : line.Substring(space + 1);
+						fsCommand.DynamicInvoke(flash, new _IShockwaveFlashEvents_FSCommandEvent(command, args));
+						Console.WriteLine("--");
+					}
+				}));
+			};
+			Application.Run(form);
 		}
 
 		/// <summary>A copy of the program's folder with the database the build makes.</summary>
@@ -44,17 +54,30 @@ namespace ABI.Tests
 			return folder;
 		}
 
-		/// <summary>Runs SQL of the test's own on the folder's database.</summary>
-		public static void Sql(string folder, string sql)
+		/// <summary>Runs SQL of the test's own on the folder's database, and returns its first value.</summary>
+		public static object Sql(string folder, string sql)
 		{
 			using (SqliteConnection cn = new SqliteConnection("Data Source=" + Path.Combine(folder, "dta", "AbiODBC2mdb.mdb")))
 			{
 				cn.Open();
-				new SqliteCommand(sql, cn).ExecuteNonQuery();
+				return new SqliteCommand(sql, cn).ExecuteScalar();
 			}
 		}
 
-		/// <summary>Starts the program in the folder, sends the commands, and returns its output.</summary>
+		/// <summary>The values the program set under this name, in order.</summary>
+		public static string[] Values(string output, string name)
+		{
+			MatchCollection found = Regex.Matches(output, "^" + name + " = (.*?)\n(?=\\w+ = |--\n)", RegexOptions.Multiline | RegexOptions.Singleline);
+			string[] values = new string[found.Count];
+			for (int i = 0; i < values.Length; i++)
+				values[i] = found[i].Groups[1].Value.Trim();
+			return values;
+		}
+
+		/// <summary>
+		/// Starts the program in the folder, sends the commands, and returns its output once it has
+		/// ended; the last command should be "9 QUIT".
+		/// </summary>
 		public static string Run(string folder, params string[] lines)
 		{
 			ProcessStartInfo start = new ProcessStartInfo("mono", "\"" + Path.Combine(folder, "ABI.Tests.exe") + "\"");
@@ -66,10 +89,31 @@ namespace ABI.Tests
 			start.EnvironmentVariables["MONO_IOMAP"] = "all";
 			using (Process p = Process.Start(start))
 			{
-				string output = p.StandardOutput.ReadToEnd();
-				p.WaitForExit();
-				return output;
+				System.Threading.Tasks.Task<string> output = p.StandardOutput.ReadToEndAsync();
+				if (!p.WaitForExit(60000))
+				{
+					p.Kill();
+					throw new TimeoutException("The program did not end: " + output.Result);
+				}
+				return output.Result;
 			}
+		}
+
+		/// <summary>Starts the services' stand-in server on a free port, and points the program at it.</summary>
+		public static Process StartServices(string folder)
+		{
+			System.Net.Sockets.TcpListener free = new System.Net.Sockets.TcpListener(System.Net.IPAddress.Loopback, 0);
+			free.Start();
+			int port = ((System.Net.IPEndPoint)free.LocalEndpoint).Port;
+			free.Stop();
+			string config = Path.Combine(folder, "ABI.exe.config");
+			File.WriteAllText(config, File.ReadAllText(config).Replace(":8731/", ":" + port + "/"));
+			ProcessStartInfo start = new ProcessStartInfo("mono", "\"" + Path.Combine(folder, "Services.exe") + "\" " + port);
+			start.UseShellExecute = false;
+			start.RedirectStandardOutput = true;
+			Process server = Process.Start(start);
+			server.StandardOutput.ReadLine();
+			return server;
 		}
 	}
 }
