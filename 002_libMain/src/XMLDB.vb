@@ -52,6 +52,7 @@ Public class XMLDB
                 Dim myDataAdapter As OleDbDataAdapter = New OleDbDataAdapter(strSQL, myConnection)
                 Dim ds As DataSet = New DataSet(CStr(tableName))
                 myDataAdapter.Fill(ds, CStr(tableName))
+                lRecCount = ds.Tables(0).Rows.Count
                 rv = ds.GetXml()
             Else
                 Dim myConnection As SqlConnection = New SqlConnection(ConnectToDB(DBPath))
@@ -608,8 +609,8 @@ Public class XMLDB
 
 
             Dim rowss As DataRowCollection = collaborationCardData.Tables(0).Rows
-            collaborationCardData.Tables(0).Rows(0).Delete()
-            da.Update(collaborationCardData, strTableName)
+            For Each rowDel As DataRow In rowss : rowDel.Delete() : Next
+            rowsdeleted = da.Update(collaborationCardData, strTableName)
 
         End If
         Return rowsdeleted
@@ -863,6 +864,10 @@ Public class XMLDB
         Dim myDataSet As DataSet = New DataSet(sTableName)
         Dim sw = New StringWriter()
         myDataSet.Tables.Add(sTableName)
+        Dim myDataAdapter As SqlDataAdapter = New SqlDataAdapter("SELECT * FROM [" & sTableName & "]", New SqlConnection(ConnectToDB()))
+        lRecCount = myDataAdapter.Fill(myDataSet, sTableName)
+        myDataSet.WriteXml(sw)
+        Return sw.ToString()
     End Function
 
 End Class

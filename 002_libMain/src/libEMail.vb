@@ -10,7 +10,7 @@ Public Class libEmail
             Dim link As New MailMessage
 
             'SMTP Server
-            Dim svr As String = "smtp.example"
+            Dim svr As String = System.Configuration.ConfigurationSettings.AppSettings("SmtpServer")
 
             link.From = strFrom
             link.To = strTo
@@ -20,7 +20,7 @@ Public Class libEmail
             ' CDO values: sendusing 2 sends through a network SMTP server, and smtpauthenticate 1
             ' selects basic authentication.
             link.Fields("http://schemas.microsoft.com/cdo/configuration/sendusing") = 2
-            link.Fields("http://schemas.microsoft.com/cdo/configuration/smtpserver") = "smtp.example"
+            link.Fields("http://schemas.microsoft.com/cdo/configuration/smtpserver") = svr
             link.Fields("http://schemas.microsoft.com/cdo/configuration/smtpauthenticate") = 1
             link.Fields("http://schemas.microsoft.com/cdo/configuration/sendusername") = "YOUR_SMTP_USERNAME"
             link.Fields("http://schemas.microsoft.com/cdo/configuration/sendpassword") = "YOUR_SMTP_PASSWORD"

@@ -51,6 +51,8 @@ namespace ABI.Tests
 			foreach (string file in Directory.GetFiles(here))
 				File.Copy(file, Path.Combine(folder, Path.GetFileName(file)));
 			File.Copy(Path.Combine(here, "dta", "AbiODBC2mdb.mdb"), Path.Combine(folder, "dta", "AbiODBC2mdb.mdb"));
+			// The program's settings, for the process that runs it here.
+			File.Copy(Path.Combine(here, "ABI.exe.config"), Path.Combine(folder, "ABI.Tests.exe.config"), true);
 			return folder;
 		}
 
@@ -106,7 +108,7 @@ namespace ABI.Tests
 			free.Start();
 			int port = ((System.Net.IPEndPoint)free.LocalEndpoint).Port;
 			free.Stop();
-			string config = Path.Combine(folder, "ABI.exe.config");
+			string config = Path.Combine(folder, "ABI.Tests.exe.config");
 			File.WriteAllText(config, File.ReadAllText(config).Replace(":8731/", ":" + port + "/"));
 			ProcessStartInfo start = new ProcessStartInfo("mono", "\"" + Path.Combine(folder, "Services.exe") + "\" " + port);
 			start.UseShellExecute = false;
