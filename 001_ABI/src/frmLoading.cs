@@ -15,7 +15,7 @@ namespace ABI
 
 		public frmLoading()
 		{
-			this.Text = "ABI Member Directory";
+			this.Text = "Loading";
 			this.FormBorderStyle = FormBorderStyle.FixedDialog;
 			this.StartPosition = FormStartPosition.CenterScreen;
 			this.ClientSize = new Size(300, 100);
@@ -26,6 +26,20 @@ namespace ABI
 			label.TextAlign = ContentAlignment.MiddleCenter;
 			this.Controls.Add(label);
 			this.Shown += delegate { shown.Set(); };
+			// Closed from another thread, as Application.Exit does: this window's own thread stops
+			// first, so that the two threads don't work on the window at once.
+			this.FormClosing += delegate
+			{
+				if (!this.InvokeRequired)
+					return;
+				ManualResetEvent stopped = new ManualResetEvent(false);
+				this.BeginInvoke(new MethodInvoker(delegate
+				{
+					stopped.Set();
+					Thread.Sleep(Timeout.Infinite);
+				}));
+				stopped.WaitOne(5000);
+			};
 		}
 
 		public static void ShowSplashScreen()
