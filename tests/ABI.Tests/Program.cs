@@ -30,6 +30,8 @@ namespace ABI.Tests
 				{
 					foreach (string line in lines)
 					{
+						if (form.IsDisposed)
+							break;
 						int space = line.IndexOf(' ');
 						string command = space < 0 ? line : line.Substring(0, space);
 						string args = space < 0 ? "" : line.Substring(space + 1);
@@ -41,7 +43,7 @@ namespace ABI.Tests
 			Application.Run(form);
 		}
 
-		/// <summary>A copy of the program's folder with the database the build makes.</summary>
+		/// <summary>A copy of the program's folder, with the database made from the program's SQL text as the build makes it.</summary>
 		public static string NewFolder()
 		{
 			string here = AppDomain.CurrentDomain.BaseDirectory;
@@ -50,7 +52,7 @@ namespace ABI.Tests
 			Directory.CreateDirectory(Path.Combine(folder, "lgs"));
 			foreach (string file in Directory.GetFiles(here))
 				File.Copy(file, Path.Combine(folder, Path.GetFileName(file)));
-			File.Copy(Path.Combine(here, "dta", "AbiODBC2mdb.mdb"), Path.Combine(folder, "dta", "AbiODBC2mdb.mdb"));
+			Sql(folder, File.ReadAllText(Path.Combine(here, "AbiODBC2mdb.sql")));
 			// The program's settings, for the process that runs it here.
 			File.Copy(Path.Combine(here, "ABI.exe.config"), Path.Combine(folder, "ABI.Tests.exe.config"), true);
 			return folder;
