@@ -69,7 +69,8 @@ namespace AxShockwaveFlashObjects
 				return;
 			e.Handled = true;
 			string line = commandBox.Text.Trim();
-			commandBox.Text = "";
+			// Cleared once the key press is over: Mono's text box breaks when it changes during one.
+			BeginInvoke(new MethodInvoker(commandBox.Clear));
 			int space = line.IndexOf(' ');
 			string command = space < 0 ? line : line.Substring(0, space);
 			string args = space < 0 ? "" : line.Substring(space + 1);
