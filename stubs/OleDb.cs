@@ -2,7 +2,7 @@
 // System.Data.OleDb throws NotImplementedException). Compiled into the program, these types take
 // precedence over System.Data's and hand the work on to SQLite through Mono.Data.Sqlite: the Data
 // Source of the connection string is the SQLite file. Jet's dialect is kept where the program relies
-// on it: TOP n, "x <> Null" read as "x Is Not Null", #date# literals, @@IDENTITY and ? parameters.
+// on it: TOP n, "x <> Null" read as "x Is Not Null", #date# literals and ? parameters.
 using System.Collections;
 using System.Collections.Generic;
 using System.Data.Common;
@@ -18,8 +18,6 @@ namespace System.Data.OleDb
 		internal SqliteConnection Sqlite;
 
 		public OleDbConnection() { }
-
-		public OleDbConnection(string connectionString) { this.connectionString = connectionString; }
 
 		public override string ConnectionString
 		{
@@ -70,8 +68,6 @@ namespace System.Data.OleDb
 	public sealed class OleDbCommand : DbCommand
 	{
 		private readonly OleDbParameterCollection parameters = new OleDbParameterCollection();
-
-		public OleDbCommand() { CommandText = ""; }
 
 		public OleDbCommand(string commandText, OleDbConnection connection)
 		{
@@ -142,7 +138,6 @@ namespace System.Data.OleDb
 			if (top.Success)
 				sql = top.Groups[1].Value + sql.Substring(top.Length) + " LIMIT " + top.Groups[3].Value;
 			sql = Regex.Replace(sql, @"<>\s*null\b", "IS NOT NULL", RegexOptions.IgnoreCase);
-			sql = Regex.Replace(sql, @"@@IDENTITY", "last_insert_rowid()", RegexOptions.IgnoreCase);
 			return Regex.Replace(sql, @"#([^#']+)#", m => "'" + DateTime.Parse(m.Groups[1].Value, CultureInfo.InvariantCulture).ToString("yyyy-MM-dd HH:mm:ss") + "'");
 		}
 	}
