@@ -4,7 +4,7 @@ Public Class Utilities
         Dim strXML As String
         Dim strRet As String
 
-        strXML = XMLDB.ReadfromDBSchema(strTable, strField, strWhere, "", False, 1, "", "", "", 1, "")
+        strXML = XMLDB.ReadfromDBSchema(strTable, strField, strWhere, strOrderBy, False, 1, "", "", "", 1, "")
 
         intCount = libXMLFunctions.getNodeCount(strXML, strField)
 

@@ -176,6 +176,7 @@ Public Class libHTML
         myListBox.Items.Clear()
         myListBox.Items.Add(New ListItem(firstRow, "NONE"))
         myListBox.AutoPostBack = AutoPostBack
+        myListBox.SelectionMode = ListSelectionMode.Multiple
         ' selectarr stays Nothing when selectedValues is empty; the same test guards its use
         ' inside the loop.
         If selectedValues <> "" Then
@@ -233,7 +234,7 @@ Public Class libHTML
     End Function
 
     Shared Function AddLabel(ByVal ID As String, ByVal Text As String, ByVal strClass As String, ByVal blnBold As Boolean, Optional ByVal strColor As String = "Black") As Label
-        Dim myColor As System.Drawing.Color
+        Dim myColor As System.Drawing.Color = System.Drawing.Color.FromName(strColor)
         Dim myLabel = New Label
         myLabel.ID = ID
         myLabel.Text = Text
@@ -312,7 +313,7 @@ Public Class libHTML
     Public Shared Function AddFullRow_Selvovik(ByVal Colspan As Long, ByVal strText As String, Optional ByVal width As Long = 100, Optional ByVal size As Long = 10) As TableRow
 
         Dim row As TableRow = libHTML.AddRow()
-        Dim cell As TableCell = libHTML.AddCell()
+        Dim cell As TableCell = libHTML.AddCell(Colspan)
         cell.Controls.Add(libHTML.TEXT(strText))
         row.Controls.Add(cell)
 

@@ -9,6 +9,7 @@ Public Class DataBoundCallerTests
         Create()
         Assert.Equal("Green", Utilities.dbLookupVal("tblItems", "Name", "Code = 'G'"))
         Assert.Equal("", Utilities.dbLookupVal("tblItems", "Name", "Code = 'Q'"))
+        Assert.Equal("Blue", Utilities.dbLookupVal("tblItems", "Name", "Deleted = 0", "Name"))
     End Sub
 
     <Fact>
@@ -37,6 +38,7 @@ Public Class DataBoundCallerTests
         Dim lb As Web.UI.WebControls.ListBox = libHTML.addListBox("lbColor", "R|B", False, "(none)", "ItemID", "Name", "Code", "tblItems", "")
         Assert.Equal({"NONE", "B", "G", "R"}, lb.Items.Cast(Of Web.UI.WebControls.ListItem).Select(Function(i) i.Value).ToArray())
         Assert.Equal({"Blue", "Red"}, lb.Items.Cast(Of Web.UI.WebControls.ListItem).Where(Function(i) i.Selected).Select(Function(i) i.Text).ToArray())
+        Assert.Contains("<select name=""lbColor"" multiple=""multiple"" size=""4"" id=""lbColor"" class=""dropdown_mid"">", Html(lb))
     End Sub
 
     <Fact>

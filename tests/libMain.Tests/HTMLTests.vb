@@ -13,7 +13,7 @@ Public Class HTMLTests
         Assert.Equal("&nbsp;&nbsp;", Html(libHTML.SPACE(2)))
         Assert.Equal("<span style=""font-weight:bold;"">Name &nbsp;</span>", Html(libHTML.TEXT("Name &nbsp;", True)))
         Assert.Equal("<b>x</b>", Html(libHTML.addLiteral("lit", "<b>x</b>")))
-        Assert.Equal("<span id=""lbl"" class=""note"" style=""font-weight:bold;"">Hi</span>", Html(libHTML.AddLabel("lbl", "Hi", "note", True)))
+        Assert.Equal("<span id=""lbl"" class=""note"" style=""color:Red;font-weight:bold;"">Hi</span>", Html(libHTML.AddLabel("lbl", "Hi", "note", True, "Red")))
     End Sub
 
     <Fact>
@@ -45,7 +45,7 @@ Public Class HTMLTests
         Dim s As String = Html(t)
         Assert.Contains("<td colspan=""3"" rowspan=""1""><span style=""font-weight:normal;""><hr width=80% size=2 class=line></span></td>", s)
         Assert.Contains("<td align=""center"" style=""border-style:None;""><span style=""font-weight:normal;"">&nbsp;</span></td>", s)
-        Assert.Contains("<span style=""font-weight:normal;"">Total</span>", s)
+        Assert.Contains("<td colspan=""2"" rowspan=""1""><span style=""font-weight:normal;"">Total</span></td>", s)
         Assert.Contains("<th align=""left"" colspan=""2"" rowspan=""3"" style=""border-style:None;white-space:nowrap;""></th><td colspan=""4"" rowspan=""1""></td>", s)
         Assert.Equal(1, libHTML.AddTable().CellPadding)
     End Sub
