@@ -166,8 +166,7 @@ namespace ABI {
             internal global::System.Data.DataColumn EXCLUDE_DIRECTORYColumn => columnEXCLUDE_DIRECTORY;
 
             internal global::System.Data.DataColumn EXCLUDE_MAILColumn => columnEXCLUDE_MAIL;
-
-            }
+        }
 
         public partial class LocalUser_tblRow : global::System.Data.DataRow {
 
