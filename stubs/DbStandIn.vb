@@ -1,7 +1,7 @@
 ' Stand-in: the common base of the System.Data.OleDb (Jet) and System.Data.SqlClient (SQL Server)
 ' stand-ins in OleDbStandIn.vb and SqlClientStandIn.vb, neither of which can run here. It hands the
 ' work on to the SQLite file named by the connection string's Data Source, through Mono.Data.Sqlite,
-' and keeps the dialect the given SQL uses: TOP n, @@IDENTITY, #date#, x <> Null.
+' and keeps the dialect the given SQL uses: TOP n, @@IDENTITY, #date#.
 Namespace StandIn
 
     Public MustInherit Class StandInConnection
@@ -54,6 +54,12 @@ Namespace StandIn
 
         Public Overrides Sub Close()
             Inner.Close()
+        End Sub
+
+        ' As the providers' connections do, disposing closes.
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then Close()
+            MyBase.Dispose(disposing)
         End Sub
 
         Public Overrides Sub ChangeDatabase(ByVal databaseName As String)
@@ -125,7 +131,7 @@ Namespace StandIn
         End Function
 
         ' The text outside quotes is read as Jet and SQL Server read it: SELECT [DISTINCT] TOP n
-        ' becomes LIMIT n, @@IDENTITY the last row id, x <> Null x Is Not Null, #date# a date text.
+        ' becomes LIMIT n, @@IDENTITY the last row id, #date# a date text.
         Private Function Translated() As Mono.Data.Sqlite.SqliteCommand
             Dim parts() As String = Split(CommandText, "'")
             Dim strLimit As String = ""
@@ -133,7 +139,6 @@ Namespace StandIn
             If m.Success Then parts(0) = "SELECT " & m.Groups(1).Value & parts(0).Substring(m.Length) : strLimit = " LIMIT " & m.Groups(2).Value
             For i As Integer = 0 To UBound(parts) Step 2
                 parts(i) = Text.RegularExpressions.Regex.Replace(parts(i), "@@IDENTITY", "last_insert_rowid()", Text.RegularExpressions.RegexOptions.IgnoreCase)
-                parts(i) = Text.RegularExpressions.Regex.Replace(parts(i), "<>\s*Null\b", "Is Not Null", Text.RegularExpressions.RegexOptions.IgnoreCase)
                 parts(i) = Text.RegularExpressions.Regex.Replace(parts(i), "#([^#]+)#", Function(d) "'" & Date.Parse(d.Groups(1).Value, Globalization.CultureInfo.InvariantCulture).ToString("yyyy-MM-dd HH:mm:ss") & "'")
             Next
             Inner.CommandText = Join(parts, "'") & strLimit

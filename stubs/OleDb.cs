@@ -2,7 +2,7 @@
 // System.Data.OleDb throws NotImplementedException). Compiled into the program, these types take
 // precedence over System.Data's and hand the work on to SQLite through Mono.Data.Sqlite: the Data
 // Source of the connection string is the SQLite file. Jet's dialect is kept where the program relies
-// on it: TOP n, "x <> Null" read as "x Is Not Null", #date# literals and ? parameters.
+// on it: TOP n, #date# literals, ? parameters and one statement a command.
 using System.Collections;
 using System.Collections.Generic;
 using System.Data.Common;
@@ -137,7 +137,8 @@ namespace System.Data.OleDb
 			Match top = Regex.Match(sql, @"^(SELECT\s+(DISTINCT\s+)?)TOP\s+(\d+)\s+", RegexOptions.IgnoreCase);
 			if (top.Success)
 				sql = top.Groups[1].Value + sql.Substring(top.Length) + " LIMIT " + top.Groups[3].Value;
-			sql = Regex.Replace(sql, @"<>\s*null\b", "IS NOT NULL", RegexOptions.IgnoreCase);
+			if (Regex.Replace(sql, "'[^']*'", "").Contains(";"))
+				throw new OleDbException("Characters found after end of SQL statement.");
 			return Regex.Replace(sql, @"#([^#']+)#", m => "'" + DateTime.Parse(m.Groups[1].Value, CultureInfo.InvariantCulture).ToString("yyyy-MM-dd HH:mm:ss") + "'");
 		}
 	}

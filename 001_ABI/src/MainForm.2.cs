@@ -359,6 +359,9 @@ namespace ABI
 					{
 						System.Data.DataSet xmlDB3 = new System.Data.DataSet("MemberDetails");
 						xmlDB3.Tables.Add(tbl.Clone());
+						// the movie sends the whole query: a search runs a SELECT only
+						if (!e.args.TrimStart().StartsWith("SELECT", StringComparison.OrdinalIgnoreCase))
+							throw new ArgumentException("A search runs a SELECT only.");
 						Comm_By_State_da.SelectCommand.CommandText = e.args.ToString();
 						Comm_By_State_da.Fill(xmlDB3.Tables[tbl.TableName.ToString()]);
 
@@ -396,7 +399,8 @@ namespace ABI
 					{
 						//vertical search
 						System.Data.DataSet xmlDB3 = new System.Data.DataSet("SearchResults");
-						
+						if (!e.args.TrimStart().StartsWith("SELECT", StringComparison.OrdinalIgnoreCase))
+							throw new ArgumentException("A search runs a SELECT only.");
 						Comm_By_State_da.SelectCommand.CommandText = e.args.ToString();
 
 						try
@@ -458,6 +462,7 @@ namespace ABI
 						catch 
 						{
 							MessageBox.Show("The ABI Directory requires Microsoft Outlook to send emails.");
+							throw;
 						}
 						this.FlashUI.SetVariable("MessageSent","true");
 					} 
@@ -472,7 +477,7 @@ namespace ABI
 					try
 					{
 						local_ds.Comm_By_State.Clear();
-						Comm_By_State_da.SelectCommand.CommandText = "SELECT DISTINCT Trim(Comm_By_State.COMPANY) AS label FROM Comm_By_State WHERE Trim(Comm_By_State.COMPANY) <> null AND Trim(Comm_By_State.COMPANY) <> '' ORDER BY Trim(Comm_By_State.COMPANY) DESC;";
+						Comm_By_State_da.SelectCommand.CommandText = "SELECT DISTINCT Trim(Comm_By_State.COMPANY) AS label FROM Comm_By_State WHERE Trim(Comm_By_State.COMPANY) Is Not Null AND Trim(Comm_By_State.COMPANY) <> '' ORDER BY Trim(Comm_By_State.COMPANY) DESC;";
 
 						local_ds.Clear();
 						Comm_By_State_da.Fill(local_ds.Comm_By_State);

@@ -43,7 +43,7 @@ Public Class Utilities
         Dim nowdate As String = Now
 
         For i = 1 To Len(nowdate)
-            qnumNum = nowdate & RndNum
+            qnumNum = Mid(RndNum & nowdate, i, 1)
             If qnumNum < "0" Or qnumNum > "9" Then qnumNum = "A"
             strQNUM = Replace(strQNUM + qnumNum, " ", "")
             strQNUM = Replace(strQNUM, ":", "")
@@ -67,7 +67,7 @@ Public Class Utilities
         End If
     End Function
     Public Shared Function roundNum(ByVal intNumber As Single) As Integer
-        Return Math.Round(intNumber + 0.5, 0)
+        Return Math.Floor(intNumber + 0.5)
 
     End Function
     Public Shared Function formatCrtDate(ByVal strVal As String) As String
@@ -259,6 +259,7 @@ Public Class Utilities
             System.IO.File.Delete(lfile)
             wiped = True
         Catch ex As Exception
+            If Not fs Is Nothing Then fs.Close()
             wiped = False
         End Try
 
@@ -358,7 +359,8 @@ Public Class libSecurity
             ' All fields are collected into one XML fragment and saved as a single tblLog record.
             XMLDB.AddRecord("tblLog", currentLogXML, 1, "", True, "")
         Catch ex As Exception
-            LogErrorMessage(ex, "WriteToLog", 2)
+            ' a failure to log its own failure is not logged again, or the two would recurse
+            If Source <> "WriteToLog" Then LogErrorMessage(ex, "WriteToLog", 2)
 
         End Try
 
@@ -374,7 +376,7 @@ Public Class libSecurity
         Dim sTimeoutMsg As String
 
         Dim oStream As System.IO.FileStream
-        Dim oTextWriter As System.IO.BinaryWriter
+        Dim oTextWriter As System.IO.StreamWriter
 
 
         Dim bDebug As Boolean = System.Configuration.ConfigurationSettings.AppSettings("Debug")
@@ -413,10 +415,10 @@ Public Class libSecurity
                         ' file.
                         oStream = System.IO.File.Open(sErrFile, System.IO.FileMode.Append, System.IO.FileAccess.Write)
 
-                        oTextWriter = New System.IO.BinaryWriter(oStream)
+                        oTextWriter = New System.IO.StreamWriter(oStream)
 
 
-                        oTextWriter.Seek(0, IO.SeekOrigin.End)
+                        oTextWriter.BaseStream.Seek(0, IO.SeekOrigin.End)
                         oTextWriter.Write(Date.Now() & "Error: " & ex.Message & vbCrLf)
                         oTextWriter.Write(Date.Now() & "Source: " & ex.Source & vbCrLf)
                         oTextWriter.Write(Date.Now() & "Stack: " & ex.StackTrace & vbCrLf)
@@ -435,11 +437,9 @@ Public Class libSecurity
                     dtCurrTime = Date.Now
                 Loop
 
-                oTextWriter = New System.IO.BinaryWriter(oStream)
+                oTextWriter = New System.IO.StreamWriter(oStream)
 
-                oTextWriter.Seek(0, IO.SeekOrigin.End)
-                ' BinaryWriter.Write(String) writes a length prefix before each string, so the log
-                ' file holds those prefix bytes ahead of every entry.
+                oTextWriter.BaseStream.Seek(0, IO.SeekOrigin.End)
                 oTextWriter.Write(Date.Now() & " -- " & sMessage & vbCrLf)
 
                 oTextWriter.Close()
@@ -450,9 +450,9 @@ Public Class libSecurity
 
                 oStream = System.IO.File.Open(sFile, System.IO.FileMode.Append, System.IO.FileAccess.Write)
 
-                oTextWriter = New System.IO.BinaryWriter(oStream)
+                oTextWriter = New System.IO.StreamWriter(oStream)
 
-                oTextWriter.Seek(0, IO.SeekOrigin.End)
+                oTextWriter.BaseStream.Seek(0, IO.SeekOrigin.End)
                 oTextWriter.Write(Date.Now() & "Error: " & ex.Message & vbCrLf)
                 oTextWriter.Write(Date.Now() & "Source: " & ex.Source & vbCrLf)
                 oTextWriter.Write(Date.Now() & "Stack: " & ex.StackTrace & vbCrLf)
@@ -557,7 +557,7 @@ Public Class libSecurity
     End Function
     Public Shared Sub LogErrorMessage(ByVal ex As Exception, ByVal Source As String, ByVal UserID As Long, Optional ByVal ClientID As Long = 0, Optional ByVal SessionID As String = "")
 
-        If SessionID = "" Then
+        If SessionID = "" Or Not IsNumeric(SessionID) Then
             WriteToLog(ClientID, ex.Message & vbCrLf & ex.StackTrace, "ERROR", ex.Source, Source, UserID)
         Else
             WriteToLog(ClientID, ex.Message & vbCrLf & ex.StackTrace, "ERROR", ex.Source, Source, UserID, SessionID)

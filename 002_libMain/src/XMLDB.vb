@@ -38,6 +38,7 @@ Public class XMLDB
                 myConnection = Nothing
             Catch ex As Exception
                 System.Diagnostics.Debug.WriteLine(ex.Message)
+                Throw
             End Try
 
         Else
@@ -120,6 +121,8 @@ Public class XMLDB
 
         Dim sw = New StringWriter()
         Dim LngCounter As Long
+        Dim strOrder As String = ""
+        strWhere = strWhere.Clone() : strFields = strFields.Clone() : strOrderBy = strOrderBy.Clone()
 
         For LngCounter = 0 To UBound(strTable)
             If Len(Trim(strWhere(LngCounter))) > 0 Then
@@ -134,6 +137,7 @@ Public class XMLDB
             End If
             If Len(Trim(strOrderBy(LngCounter))) > 0 Then
                 strOrderBy(LngCounter) = "Order by " & strOrderBy(LngCounter)
+                strOrder = strOrderBy(LngCounter)
             Else
                 strOrderBy(LngCounter) = ""
             End If
@@ -142,9 +146,11 @@ Public class XMLDB
                 strSQL = strSQL & " UNION "
             End If
 
-            strSQL = strSQL & "SELECT  " & strFields(LngCounter) & " FROM " & strTable(LngCounter) & " " & strWhere(LngCounter) & " " & strOrderBy(LngCounter)
+            strSQL = strSQL & "SELECT  " & strFields(LngCounter) & " FROM " & strTable(LngCounter) & " " & strWhere(LngCounter)
 
         Next
+        ' a UNION takes one ORDER BY, after its last SELECT
+        strSQL = strSQL & " " & strOrder
 
         Dim myConnection As SqlClient.SqlConnection
         myConnection = New SqlClient.SqlConnection(ConnectToDB(DBPAth))
@@ -236,7 +242,7 @@ Public class XMLDB
             strSQL = "SELECT * FROM " & strtable & " " & strwhere
 
             If (connType = 1) Then
-                Dim cn As SqlConnection = New SqlConnection()
+                Using cn As SqlConnection = New SqlConnection()
                 Dim ds As DataSet = New DataSet(strtable)
                 Dim da As SqlDataAdapter = New SqlDataAdapter()
                 cn.ConnectionString = ConnectToDB(DBPAth)
@@ -289,7 +295,7 @@ Public class XMLDB
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Decimal").FullName) Then
                             NewVal = DBNull.Value
                         Else
-
+                            NewVal = DBNull.Value
                         End If
                     End Try
 
@@ -301,10 +307,11 @@ Public class XMLDB
                 strSQL = ds.GetXml()
                 da.Update(ds, strtable)
                 cn.Close()
+                End Using
             Else
                 Dim ds As DataSet = New DataSet(strtable)
                 Dim da As OleDbDataAdapter = New OleDbDataAdapter()
-                Dim cn As OleDbConnection = New OleDbConnection()
+                Using cn As OleDbConnection = New OleDbConnection()
                 cn.ConnectionString = ConnectToDB(DBPAth)
                 da.SelectCommand = New OleDbCommand(strSQL, cn)
                 Dim XcmdBld As OleDbCommandBuilder = New OleDbCommandBuilder(da)
@@ -359,7 +366,7 @@ Public class XMLDB
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Int32").FullName) Then
                             NewVal = CInt(InnerText)
                         Else
-
+                            NewVal = DBNull.Value
                         End If
                     End Try
 
@@ -371,18 +378,19 @@ Public class XMLDB
                 strSQL = ds.GetXml()
                 da.Update(ds, strtable)
                 cn.Close()
+                End Using
             End If
 
         Catch exp As Exception
-
+            Throw
         End Try
 
 
     End Function
 
     Public Shared Function AddRecord(ByVal strTableName As String, ByVal lxmlstr As String, Optional ByVal connType As Integer = 1, Optional ByVal XmlPath As String = "", Optional ByVal returnPK As Boolean = True, Optional ByVal DBPath As String = "") As Integer
+        Dim newRow As DataRow
         Try
-            Dim newRow As DataRow
             Dim pkval As Integer
             Dim strSQL As String
             Dim ins_command As String
@@ -493,7 +501,7 @@ Public class XMLDB
                         If ColDataType.FullName = System.Type.GetType("System.String").FullName Then
                             ins_values = ins_values & "'" & Replace(InnerText, "'", "''") & "', "
                         ElseIf ColDataType.FullName = System.Type.GetType("System.Boolean").FullName Then
-                            ins_values = ins_values & InnerText & " , "
+                            ins_values = ins_values & IIf(IsNumeric(InnerText), InnerText, CBool(NewVal)) & " , "
                         ElseIf ColDataType.FullName = System.Type.GetType("System.Char").FullName Then
                             ins_values = ins_values & "'" & Replace(InnerText, "'", "''") & "', "
                         ElseIf ColDataType.FullName = System.Type.GetType("System.DateTime").FullName Then
@@ -548,6 +556,8 @@ Public class XMLDB
             Return pkval
         Catch ex As Exception
             Debug.Write(ex.Message)
+            ' a row that went in, whose key alone would not go back into its first column, is added
+            If newRow Is Nothing OrElse newRow.RowState <> DataRowState.Added OrElse newRow.HasErrors Then Throw
         End Try
 
     End Function
@@ -587,7 +597,7 @@ Public class XMLDB
         End If
         If (connType <> 2) Then
 
-            Dim cn As SqlConnection = New SqlConnection(ConnectToDB(DBPAth))
+            Using cn As SqlConnection = New SqlConnection(ConnectToDB(DBPAth))
             cn.Open()
             strSQL = "Delete from " & strTableName
             If Trim(strWhere) <> "" Then
@@ -597,6 +607,7 @@ Public class XMLDB
             Dim cmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(strSQL, cn)
             rowsdeleted = cmd.ExecuteNonQuery()
             cn.Close()
+            End Using
 
         Else
 
@@ -672,7 +683,7 @@ Public class XMLDB
             strSQL = "SELECT * FROM " & strtable & " " & strwhere
 
             If (connType = 1) Then
-                Dim cn As SqlConnection = New SqlConnection()
+                Using cn As SqlConnection = New SqlConnection()
                 Dim ds As DataSet = New DataSet(strtable)
                 Dim da As SqlDataAdapter = New SqlDataAdapter()
                 cn.ConnectionString = ConnectToDB(DBPAth)
@@ -726,7 +737,7 @@ Public class XMLDB
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Decimal").FullName) Then
                                 NewVal = DBNull.Value
                             Else
-
+                                NewVal = DBNull.Value
                             End If
                         End Try
 
@@ -739,11 +750,12 @@ Public class XMLDB
                     da.Update(ds, strtable)
                     cn.Close()
                 Next
+                End Using
 
             Else
                 Dim ds As DataSet = New DataSet(strtable)
                 Dim da As OleDbDataAdapter = New OleDbDataAdapter()
-                Dim cn As OleDbConnection = New OleDbConnection()
+                Using cn As OleDbConnection = New OleDbConnection()
                 cn.ConnectionString = ConnectToDB(DBPAth)
                 da.SelectCommand = New OleDbCommand(strSQL, cn)
                 Dim XcmdBld As OleDbCommandBuilder = New OleDbCommandBuilder(da)
@@ -763,7 +775,7 @@ Public class XMLDB
                     NL = xml.SelectNodes("/*/*/*")
                     Dim count, j
                     Dim ColumnName As String
-                    ds.Tables(0).Rows(0).BeginEdit()
+                    ds.Tables(0).Rows(i).BeginEdit()
 
                     count = NL.Count
 
@@ -795,7 +807,7 @@ Public class XMLDB
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Decimal").FullName) Then
                                 NewVal = DBNull.Value
                             Else
-
+                                NewVal = DBNull.Value
                             End If
                         End Try
 
@@ -808,11 +820,12 @@ Public class XMLDB
                     da.Update(ds, strtable)
                     cn.Close()
                 Next
+                End Using
 
             End If
 
         Catch exp As Exception
-
+            Throw
         End Try
 
 
@@ -827,7 +840,7 @@ Public class XMLDB
         Dim rowsUpdated As Integer
 
         If (connType <> 2) Then
-            Dim cn As SqlConnection = New SqlConnection(ConnectToDB(DBPAth))
+            Using cn As SqlConnection = New SqlConnection(ConnectToDB(DBPAth))
             cn.Open()
 
             strSQL = "Update " & strTable
@@ -841,8 +854,9 @@ Public class XMLDB
 
             rowsUpdated = cmd.ExecuteNonQuery()
             cn.Close()
+            End Using
         Else
-            Dim cn As OleDbConnection = New OleDbConnection(ConnectToDB(DBPAth))
+            Using cn As OleDbConnection = New OleDbConnection(ConnectToDB(DBPAth))
 
             cn.Open()
             strSQL = "Update " & strTable
@@ -855,7 +869,7 @@ Public class XMLDB
             Dim cmd As oledb.OleDbCommand = New OleDb.OleDbCommand(strSQL, cn)
             rowsUpdated = cmd.ExecuteNonQuery()
             cn.Close()
-
+            End Using
         End If
 
         Return rowsUpdated

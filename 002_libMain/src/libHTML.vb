@@ -204,7 +204,7 @@ Public Class libHTML
 
     Public Shared Function AddTable() As Table
         Dim t As New Table
-        Unit.Percentage(100)
+        t.Width = Unit.Percentage(100)
         t.CellPadding = 1
         t.CellSpacing = 1
 
@@ -291,8 +291,7 @@ Public Class libHTML
     ' A blank row to insert between groups
     Public Shared Function addBlankRow() As TableRow
         Dim row As TableRow = libHTML.AddRow()
-        Dim cell As TableCell = libHTML.AddCell()
-        cell.Controls.Add(libHTML.AddBlankCell())
+        Dim cell As TableCell = libHTML.AddBlankCell()
         row.Controls.Add(cell)
         Return row
     End Function

@@ -230,7 +230,7 @@ Public Class libXMLFunctions
 
                 xmlnode1 = InsertIntoXML(oDOM, sParentElement, oChild, lParentPosition)
             Else
-
+                xmlnode1 = InsertIntoXML(oDOM, sParentElement, oChild, lParentPosition)
             End If
         End If
         Return xmlnode1
@@ -263,7 +263,7 @@ Public Class libXMLFunctions
             If sParentElement = "" Then
                 oParent = oDOM.DocumentElement
             Else
-                oNL = oDOM.GetElementsByTagName(sParentElement)
+                oNL = oDOM.GetElementsByTagName(System.Xml.XmlConvert.EncodeName(sParentElement))
                 If oNL.Count > 0 Then
                     If lParentPosition >= 0 And lParentPosition < (oNL.Count) Then
                         oParent = oNL.Item(lParentPosition)
@@ -294,8 +294,8 @@ Public Class libXMLFunctions
     End Function
 
     ''' <summary>
-    ''' Creates or overwrites strPath with strData plus a line break. Errors are swallowed, and the
-    ''' writer is closed only if it was opened.
+    ''' Creates or overwrites strPath with strData plus a line break, and returns True; an error
+    ''' returns False. The writer is closed only if it was opened.
     ''' </summary>
     Shared Function WriteToFile(ByVal strData As String, ByVal strPath As String)
 
@@ -304,8 +304,9 @@ Public Class libXMLFunctions
         Try
             objWriter = System.IO.File.CreateText(strPath)
             objWriter.WriteLine(strData)
-
+            WriteToFile = True
         Catch exp As Exception
+            WriteToFile = False
         End Try
 
         If Not objWriter Is Nothing Then

@@ -77,7 +77,8 @@ namespace ABI.Tests
 		public void HorizontalSearch_SendsTheRows_AndLogsTheQueryAndResult()
 		{
 			string sql = "SELECT TOP 2 ID, LAST_NAME FROM Comm_By_State";
-			XmlDocument result = Xml(Program.Values(Run("4 " + sql, Quit), "FlashP")[0]);
+			// a search text that is not a SELECT changes nothing
+			XmlDocument result = Xml(Program.Values(Run("4 DELETE FROM Comm_By_State", "4 " + sql, Quit), "FlashP")[0]);
 			Assert.Equal(new[] { "10001", "10002" }, result.SelectNodes("/MemberDetails/MemberDetails/@ID").Cast<XmlNode>().Select(n => n.Value));
 			Assert.Equal(sql, File.ReadAllText(Path.Combine(folder, "lgs", "SQLLogs.txt")).Trim());
 			Assert.Equal(2, Xml(File.ReadAllText(Path.Combine(folder, "lgs", "SEARCH_RESULT.xml"))).SelectNodes("/MemberDetails/MemberDetails").Count);
@@ -88,7 +89,7 @@ namespace ABI.Tests
 		public void VerticalSearch_SendsTheRows_AndLogsTheQuery()
 		{
 			string sql = "SELECT * FROM Comm_By_State WHERE LAST_NAME LIKE 'Sm%'";
-			XmlDocument result = Xml(Program.Values(Run("5 " + sql, Quit), "FlashQ")[0]);
+			XmlDocument result = Xml(Program.Values(Run("5 DELETE FROM Comm_By_State", "5 " + sql, Quit), "FlashQ")[0]);
 			Assert.Equal(new[] { "Smithfield", "Smalley" }, result.SelectNodes("/SearchResults/*/@LAST_NAME").Cast<XmlNode>().Select(n => n.Value));
 			Assert.Equal(sql, File.ReadAllText(Path.Combine(folder, "lgs", "SQLLogs.txt")).Trim());
 			Assert.Equal(2, Xml(File.ReadAllText(Path.Combine(folder, "lgs", "SEARCH_RESULT.xml"))).SelectNodes("/SearchResults/*").Count);

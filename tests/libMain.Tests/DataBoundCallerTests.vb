@@ -56,9 +56,14 @@ Public Class DataBoundCallerTests
             Throw New InvalidOperationException("Search failed")
         Catch ex As Exception
             libSecurity.LogErrorMessage(ex, "Search.aspx", 42)
+            libSecurity.LogErrorMessage(ex, "Search.aspx", 42, 0, "s1abc")
         End Try
         Assert.Equal("3|Profile saved|INFO|SAVE|Profile.aspx|9|42", Scalar(f, "SELECT ClientID || '|' || Message || '|' || Type || '|' || LogAction || '|' || Source || '|' || DocID || '|' || UserID FROM tblLog WHERE LogID = 1"))
         Assert.Equal("0|ERROR|libMain.Tests|Search.aspx|42", Scalar(f, "SELECT ClientID || '|' || Type || '|' || LogAction || '|' || Source || '|' || UserID FROM tblLog WHERE LogID = 2"))
         Assert.StartsWith("Search failed" & vbCrLf, CStr(Scalar(f, "SELECT Message FROM tblLog WHERE LogID = 2")))
+        Assert.Equal(3L, Scalar(f, "SELECT count(*) FROM tblLog"))
+        ' with no log table, the failure to log is dropped and the caller goes on
+        Exec(f, "DROP TABLE tblLog")
+        libSecurity.WriteToLog(3, "Profile saved", "INFO", "SAVE", "Profile.aspx", 42, 9)
     End Sub
 End Class

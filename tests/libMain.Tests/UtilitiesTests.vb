@@ -19,6 +19,7 @@ Public Class UtilitiesTests
         Assert.DoesNotContain(" ", q)
         Assert.DoesNotContain(":", q)
         Assert.DoesNotContain("/", q)
+        Assert.NotEqual(Utilities.qnum(), Utilities.qnum())
     End Sub
 
     <Fact>
@@ -29,9 +30,11 @@ Public Class UtilitiesTests
     End Sub
 
     <Fact>
-    Sub roundNum_AddsAHalfThenRounds()
-        Assert.Equal(3, Utilities.roundNum(2.2))
+    Sub roundNum_RoundsHalfUp()
+        Assert.Equal(2, Utilities.roundNum(2.2))
         Assert.Equal(5, Utilities.roundNum(4.6))
+        Assert.Equal(3, Utilities.roundNum(2.5))
+        Assert.Equal(3, Utilities.roundNum(3))
     End Sub
 
     <Fact>

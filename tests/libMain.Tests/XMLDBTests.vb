@@ -28,6 +28,7 @@ Public Class XMLDBTests
         Dim x As String = XMLDB.ReadfromDB("tblItems", "Type, count(*) AS N", "", "Type", False, "Type", "", "count(*) > 1")
         Assert.Equal(1, getNodeCount(x, "N"))
         Assert.Equal("3", getTxtfromXML(x, "N"))
+        Assert.ThrowsAny(Of Exception)(Function() XMLDB.ReadfromDB("tblNone", "Code", "", n))
     End Sub
 
     <Fact>
@@ -49,6 +50,9 @@ Public Class XMLDBTests
         ds.ReadXml(New IO.StringReader(XMLDB.ReadfromDBUnionSchema({"tblItems", "Comm_By_State"}, {"Name", "COMPANY"}, {"Type = 2", "BUSINESS = 1"}, {"", ""}, n)))
         Assert.Equal(2, n)
         Assert.Equal({"Alder & Co", "Blue"}, ds.Tables("UnionTable").Select("", "Name").Select(Function(r) CStr(r(0))).ToArray())
+        ' an order given for the first SELECT orders the whole UNION
+        Dim x As String = XMLDB.ReadfromDBUnionSchema({"tblItems", "Comm_By_State"}, {"Name", "COMPANY"}, {"Type = 1", "BUSINESS = 1"}, {"Name DESC", ""}, n)
+        Assert.Equal("Alder & Co", getTxtfromXML(x, "Name", 4))
     End Sub
 
     <Fact>
@@ -92,15 +96,18 @@ Public Class XMLDBTests
 
     ' The text NULL clears a field and a date that does not convert is stored as NULL; an empty
     ' text clears the field on Jet and is kept as text on SQL Server.
-    <Theory, InlineData(1, "1|1|0"), InlineData(2, "1|1|1")>
+    ' A number that does not convert is stored as NULL too.
+    <Theory, InlineData(1, "1|1|0|1"), InlineData(2, "1|1|1|1")>
     Sub WriteToDB_NullEmptyAndUnconvertibleTexts(ByVal connType As Integer, ByVal strNulls As String)
         Dim f As String = Create()
         Dim x As String = puttxtinxml("", "UID", Uid1)
         x = puttxtinxml(x, "COMPANY", "NULL")
         x = puttxtinxml(x, "PAID_THRU", "not a date")
         x = puttxtinxml(x, "ID", "")
+        x = puttxtinxml(x, "Main_Rec", "2")
+        x = puttxtinxml(x, "BUSINESS", "many")
         XMLDB.WriteToDB("Comm_By_State", x, "UID='" & Uid1 & "'", connType, DbPath(f, connType))
-        Assert.Equal(strNulls, Row(f, "COMPANY IS NULL,PAID_THRU IS NULL,ID IS NULL", "UID='" & Uid1 & "'"))
+        Assert.Equal(strNulls, Row(f, "COMPANY IS NULL,PAID_THRU IS NULL,ID IS NULL,BUSINESS IS NULL", "UID='" & Uid1 & "'"))
     End Sub
 
     <Theory, InlineData(1), InlineData(2)>
@@ -112,6 +119,17 @@ Public Class XMLDBTests
         x = puttxtinxml(x, "Deleted", "False")
         Assert.Equal(5, XMLDB.AddRecord("tblItems", x, connType, "", True, DbPath(f, connType)))
         Assert.Equal("Y|Yellow|2|0", CStr(Scalar(f, "SELECT Code || '|' || Name || '|' || Type || '|' || Deleted FROM tblItems WHERE ItemID = 5")))
+    End Sub
+
+    ' A write that fails is reported to the caller.
+    <Theory, InlineData(1), InlineData(2)>
+    Sub WriteToDB_WriteToDBBatch_AndAddRecord_ThrowOnAnUnknownColumnOrATakenKey(ByVal connType As Integer)
+        Dim f As String = Create()
+        Dim x As String = puttxtinxml("", "Colour", "Grey")
+        Assert.ThrowsAny(Of Exception)(Function() XMLDB.WriteToDB("tblItems", x, "Code = 'R'", connType, DbPath(f, connType)))
+        Assert.ThrowsAny(Of Exception)(Function() XMLDB.WriteToDBBatch("tblItems", x, "Type = 1", connType, DbPath(f, connType)))
+        Assert.ThrowsAny(Of Exception)(Function() XMLDB.AddRecord("tblItems", x, connType, "", True, DbPath(f, connType)))
+        Assert.ThrowsAny(Of Exception)(Function() XMLDB.AddRecord("tblItems", puttxtinxml("", "ItemID", "1"), connType, "", True, DbPath(f, connType)))
     End Sub
 
     <Theory, InlineData(1), InlineData(2)>

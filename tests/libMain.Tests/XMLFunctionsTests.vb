@@ -38,6 +38,7 @@ Public Class XMLFunctionsTests
         Assert.Equal("<r><p><Title>a &amp; b</Title></p></r>", InsertIntoXML("<r><p/></r>", "p", "Title", "a & b"))
         Assert.Equal("<r><p>text</p></r>", InsertIntoXML("<r><p/></r>", "p", "text"))
         Assert.Equal("<r><p /><q><b /></q></r>", InsertIntoXML("<r><p/></r>", "q", "<b/>"))
+        Assert.Equal("<r><p><Title /></p></r>", InsertIntoXML("<r><p/></r>", "p", "Title", CStr(Nothing)))
     End Sub
 
     <Fact>
