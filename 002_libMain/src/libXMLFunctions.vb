@@ -228,10 +228,9 @@ Public Class libXMLFunctions
                 Catch ex As Exception
                 End Try
 
-                xmlnode1 = InsertIntoXML(oDOM, sParentElement, oChild, lParentPosition)
-            Else
-                xmlnode1 = InsertIntoXML(oDOM, sParentElement, oChild, lParentPosition)
             End If
+            ' a Nothing value adds the element empty
+            xmlnode1 = InsertIntoXML(oDOM, sParentElement, oChild, lParentPosition)
         End If
         Return xmlnode1
 
