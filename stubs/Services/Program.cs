@@ -1,4 +1,4 @@
-// Stand-in for the maker's server of the two SOAP web services that 001_ABI calls through its
+// Stand-in for the maker's server of the two SOAP web services that the program calls through its
 // ValidateSvc and UpdateDBSvc proxies. Listens on http://127.0.0.1:<port>/ (port from the command
 // line, 8731 if none) and answers SOAP 1.1 POSTs: VerifyUser (the membership check) always
 // refuses; UpdateDB answers the members of members.xml (beside the program) whose LAST_UPDATED is
