@@ -1,7 +1,8 @@
 Imports Xunit
 Imports libMain
 
-' L4, L5 and L6's data-bound callers on the default connection (SQL Server), here the test's file.
+' The data-bound callers in libHTML, Utilities and libSecurity, on the default connection
+' (SQL Server), here the test's file.
 Public Class DataBoundCallerTests
 
     <Fact>

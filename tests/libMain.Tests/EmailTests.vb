@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports Xunit
 
-' L7: libEmail.sendMessage through the SMTP server named by the setting SmtpServer (port 25).
+' libEmail.sendMessage through the SMTP server named by the setting SmtpServer (port 25).
 Public Class EmailTests
 
     ' A small SMTP server on this machine that takes one mail and keeps its text.

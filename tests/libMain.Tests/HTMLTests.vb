@@ -2,7 +2,7 @@ Imports System.Web.UI.WebControls
 Imports Xunit
 Imports libMain
 
-' L4: libHTML's control factories, rendered to HTML as a page renders them.
+' libHTML's control factories, rendered to HTML as a page renders them.
 Public Class HTMLTests
 
     <Fact>

@@ -2,7 +2,7 @@ Imports System.Web
 Imports Xunit
 Imports libMain
 
-' L6: libSecurity's file log, back-door checks and error-page scripts.
+' libSecurity's file log, back-door checks and error-page scripts.
 Public Class SecurityTests
 
     <Fact>

@@ -2,7 +2,7 @@ Imports System.Web.UI.WebControls
 Imports Xunit
 Imports libMain
 
-' L5: Utilities' text, number, date, page and file helpers.
+' Utilities' text, number, date, page and file helpers.
 Public Class UtilitiesTests
 
     <Fact>

@@ -2,7 +2,7 @@ Imports Xunit
 Imports libMain
 Imports libMain.libXMLFunctions
 
-' L1 and L2: XMLDB reads and writes on SQL Server (connType 1) and Jet (2), here on the test's file.
+' XMLDB's reads and writes on SQL Server (connType 1) and Jet (2), here on the test's file.
 Public Class XMLDBTests
 
     Private Shared Function Row(ByVal f As String, ByVal strFields As String, ByVal strWhere As String) As String

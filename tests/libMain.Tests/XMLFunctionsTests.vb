@@ -2,7 +2,7 @@ Imports System.Xml
 Imports Xunit
 Imports libMain.libXMLFunctions
 
-' L3: libXMLFunctions.
+' libXMLFunctions' XML helpers.
 Public Class XMLFunctionsTests
 
     <Fact>
