@@ -7,7 +7,7 @@ namespace ABI
 	/// </summary>
 	public class InternetCS
 	{
-		public static bool InConnectedToInternet()
+		public static bool IsConnectedToInternet()
 		{
 			return NetworkInterface.GetIsNetworkAvailable();
 		}

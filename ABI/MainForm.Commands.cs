@@ -27,7 +27,7 @@ namespace ABI
 
 		private bool CheckForInternetConnection()
 		{
-			return InternetCS.InConnectedToInternet();
+			return InternetCS.IsConnectedToInternet();
 		}
 
 		private void SendUserToFlash()
@@ -43,7 +43,7 @@ namespace ABI
 
 			foreach (System.Data.DataColumn col in local_ds.LocalUser_tbl.Columns)
 			{
-				xmlw.WriteAttributeString(col.ColumnName.ToString(), local_ds.LocalUser_tbl[0][col.ColumnName.ToString()].ToString());
+				xmlw.WriteAttributeString(col.ColumnName, local_ds.LocalUser_tbl[0][col.ColumnName].ToString());
 			}		
             
 			
@@ -89,7 +89,7 @@ namespace ABI
 			{
 				DateTime lastLocalUpdate = local_ds.MaxDate[0].LAST_UPDATED;
 				ABI.UpdateDBSvc.ABI_UpdateService webREF = new ABI.UpdateDBSvc.ABI_UpdateService();
-				string strREF = webREF.UpdateDB(lastLocalUpdate.ToString()).ToString();
+				string strREF = webREF.UpdateDB(lastLocalUpdate.ToString());
 
 				System.Data.DataSet dsREF = new System.Data.DataSet();
 				System.Data.DataTable tblREF = new System.Data.DataTable();
@@ -100,15 +100,13 @@ namespace ABI
 
 				if (strREF == "NO UPDATES")
 				{
-					this.FlashUI.SetVariable("Umsg", dsREF.GetXml().ToString());
+					this.FlashUI.SetVariable("Umsg", dsREF.GetXml());
 				}
 				else
 				{
 				
 					xDoc.LoadXml(strREF);
 					xDoc.PreserveWhitespace = false;
-					XPathNavigator nav = xDoc.CreateNavigator();
-					nav.MoveToRoot();
 
 					//Get Number of Rows Affected
 					XmlNode node = xDoc.SelectSingleNode("//recordset");
@@ -119,35 +117,29 @@ namespace ABI
 					string[] arrFieldsAffected = 
 						fieldsAffected.Split(new Char[] {','});
 
-					System.Data.DataColumnCollection colColl = local_ds.Comm_By_State.Columns;
-
 					for (int i = 0; i < arrFieldsAffected.Length; i++ )
 					{
-						tblREF.Columns.Add(arrFieldsAffected.GetValue(i).ToString());						
+						tblREF.Columns.Add(arrFieldsAffected[i]);						
 					}
 
 					string xmlNode ="";
 					string userid = "";
 					string xmlValue ="";
 					string item = "";
-					string associated = "";
 
 					for (int i=0; i < numRowsAffected; i++)
 					{
-						System.Data.DataRow myNewRow;
-						myNewRow = tblREF.NewRow();
 						System.Data.DataRow nr = tblREF.NewRow();
 						nr.BeginEdit();
 						for (int s =0; s < arrFieldsAffected.Length; s++)
 						{
 							try 
 							{
-								nr[arrFieldsAffected.GetValue(s).ToString()] 
+								nr[arrFieldsAffected[s]] 
 								= nodeList[s].ChildNodes[i].InnerText;
-								xmlValue = nodeList[s].ChildNodes[i].InnerText.ToString();
+								xmlValue = nodeList[s].ChildNodes[i].InnerText;
 
 								item = nodeList[s].Attributes.Item(0).Value;
-								associated = nodeList[s].ChildNodes[i].Name.ToString();
 								try 
 								{
 									//keeps only the integer part of these numeric fields
@@ -204,7 +196,7 @@ namespace ABI
 						local_ds.Merge(dsREF);
 						local_ds.AcceptChanges();
 						Comm_By_State_da.Update(this.local_ds.Comm_By_State);
-						this.FlashUI.SetVariable("Umsg", dsREF.GetXml().ToString());
+						this.FlashUI.SetVariable("Umsg", dsREF.GetXml());
 					} 
 					catch 
 					{
@@ -221,9 +213,9 @@ namespace ABI
 		{
 			try
 			{
-				string cnS = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Application.StartupPath + "\\dta\\AbiODBC2mdb.mdb;Jet OLEDB:Database Password=" + cnixn.ToString();
-				cn.ConnectionString = cnS.ToString();
-				Local_cn.ConnectionString = cnS.ToString();
+				string cnS = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Application.StartupPath + "\\dta\\AbiODBC2mdb.mdb;Jet OLEDB:Database Password=" + dbPassword;
+				cn.ConnectionString = cnS;
+				Local_cn.ConnectionString = cnS;
 				this.local_ds.Comm_By_State.Clear();
 				this.local_ds.ABI_COMMITTEES.Clear();
 			}
@@ -231,7 +223,6 @@ namespace ABI
 			{
 			}
 
-			string postCommand = "Search";
 			switch (Convert.ToInt16(e.command))
 			{
 				case 0:
@@ -288,11 +279,9 @@ namespace ABI
 
 						System.Data.DataTable path = new System.Data.DataTable();			
 
-						string cmdtxt = "SELECT TOP 1 [Comm_By_State].* FROM [Comm_By_State] WHERE [Comm_By_State].[ID] = ?";
-
-						Comm_By_State_da.SelectCommand.CommandText = cmdtxt.ToString();
+						Comm_By_State_da.SelectCommand.CommandText = "SELECT TOP 1 [Comm_By_State].* FROM [Comm_By_State] WHERE [Comm_By_State].[ID] = ?";
 						Comm_By_State_da.SelectCommand.Parameters.Clear();
-						Comm_By_State_da.SelectCommand.Parameters.AddWithValue("@ID", uid_password.GetValue(0).ToString());
+						Comm_By_State_da.SelectCommand.Parameters.AddWithValue("@ID", uid_password[0]);
 
 						try
 						{
@@ -318,7 +307,6 @@ namespace ABI
 							local_ds.LocalUser_tbl.Rows.InsertAt(nr, 0);
 
 							localUser_da.Update(local_ds.LocalUser_tbl);
-							string emailS = local_ds.LocalUser_tbl[0].ID.ToString();
 							if (VerifyLocalMembership() < 0)
 							{
 								VerifyRemoteMembership(uid_password.GetValue(0).ToString());
@@ -357,15 +345,15 @@ namespace ABI
 
 					try
 					{
-						System.Data.DataSet xmlDB3 = new System.Data.DataSet("MemberDetails");
-						xmlDB3.Tables.Add(tbl.Clone());
+						System.Data.DataSet searchResults = new System.Data.DataSet("MemberDetails");
+						searchResults.Tables.Add(tbl.Clone());
 						// the movie sends the whole query: a search runs a SELECT only
 						if (!e.args.TrimStart().StartsWith("SELECT", StringComparison.OrdinalIgnoreCase))
 							throw new ArgumentException("A search runs a SELECT only.");
-						Comm_By_State_da.SelectCommand.CommandText = e.args.ToString();
-						Comm_By_State_da.Fill(xmlDB3.Tables[tbl.TableName.ToString()]);
+						Comm_By_State_da.SelectCommand.CommandText = e.args;
+						Comm_By_State_da.Fill(searchResults.Tables[tbl.TableName]);
 
-						foreach (System.Data.DataColumn col in xmlDB3.Tables[tbl.TableName.ToString()].Columns)
+						foreach (System.Data.DataColumn col in searchResults.Tables[tbl.TableName].Columns)
 						{
 							col.ColumnMapping = System.Data.MappingType.Attribute;
 						}
@@ -376,21 +364,19 @@ namespace ABI
 							StreamWriter logSQL =
 								new StreamWriter(Application.StartupPath + "\\lgs\\SQLLogs.txt");
 
-								logSQL.WriteLine(Comm_By_State_da.SelectCommand.CommandText.ToString());
+								logSQL.WriteLine(Comm_By_State_da.SelectCommand.CommandText);
 							logSQL.Close();
 						}
 						catch{}
 
 						try
 						{
-							String Query1 = Application.StartupPath + "\\lgs\\SEARCH_RESULT.xml";
-							xmlDB3.WriteXml(Query1);
-							String Query2 = Application.StartupPath + "\\lgs\\SEARCH_RESULT.xls";
-							xmlDB3.WriteXml(Query2);
+							searchResults.WriteXml(Application.StartupPath + "\\lgs\\SEARCH_RESULT.xml");
+							searchResults.WriteXml(Application.StartupPath + "\\lgs\\SEARCH_RESULT.xls");
 						}
 						catch{}
 						
-						this.FlashUI.SetVariable("FlashP",xmlDB3.GetXml().ToString());
+						this.FlashUI.SetVariable("FlashP",searchResults.GetXml());
 					}
 					catch{}
 					break;
@@ -398,37 +384,35 @@ namespace ABI
 					try
 					{
 						//vertical search
-						System.Data.DataSet xmlDB3 = new System.Data.DataSet("SearchResults");
+						System.Data.DataSet searchResults = new System.Data.DataSet("SearchResults");
 						if (!e.args.TrimStart().StartsWith("SELECT", StringComparison.OrdinalIgnoreCase))
 							throw new ArgumentException("A search runs a SELECT only.");
-						Comm_By_State_da.SelectCommand.CommandText = e.args.ToString();
+						Comm_By_State_da.SelectCommand.CommandText = e.args;
 
 						try
 						{
 							StreamWriter logSQL = new System.IO.StreamWriter(Application.StartupPath + "\\lgs\\SQLLogs.txt");
-							logSQL.WriteLine(Comm_By_State_da.SelectCommand.CommandText.ToString());
+							logSQL.WriteLine(Comm_By_State_da.SelectCommand.CommandText);
 							logSQL.Close();
 						}
 						catch{}
 						
-						Comm_By_State_da.Fill(xmlDB3);
+						Comm_By_State_da.Fill(searchResults);
 						
-						foreach (System.Data.DataColumn col in xmlDB3.Tables[0].Columns)
+						foreach (System.Data.DataColumn col in searchResults.Tables[0].Columns)
 						{
 							col.ColumnMapping = System.Data.MappingType.Attribute;
 						}
 
 						try
 						{
-							String Query1 = Application.StartupPath + "\\lgs\\SEARCH_RESULT.xml";
-							xmlDB3.WriteXml(Query1);
+							searchResults.WriteXml(Application.StartupPath + "\\lgs\\SEARCH_RESULT.xml");
 
-							String Query2 = Application.StartupPath + "\\lgs\\SEARCH_RESULT.xls";
-							xmlDB3.WriteXml(Query2);
+							searchResults.WriteXml(Application.StartupPath + "\\lgs\\SEARCH_RESULT.xls");
 						}
 						catch{}
 
-						this.FlashUI.SetVariable("FlashQ",xmlDB3.GetXml().ToString());
+						this.FlashUI.SetVariable("FlashQ",searchResults.GetXml());
 
 					}
 					catch{}
@@ -437,25 +421,19 @@ namespace ABI
 
 				case 6:
 					//this is for sending email
-					string[]MyEmailAddr = e.args.ToString().Split(new Char[] {'#'});
+					string[]MyEmailAddr = e.args.Split(new Char[] {'#'});
 
 					try 
 					{
-						System.Web.Mail.MailMessage mailR = new System.Web.Mail.MailMessage();
-                        mailR.To = MyEmailAddr.GetValue(0).ToString();
-
 						try 
 						{
 							Microsoft.Office.Interop.Outlook.Application MyApp =
 								new Microsoft.Office.Interop.Outlook.ApplicationClass();
                                     
-							Microsoft.Office.Interop.Outlook.Application ThisApp =
-								new Microsoft.Office.Interop.Outlook.ApplicationClass();
-                                    
 							Microsoft.Office.Interop.Outlook.MailItemClass ThisItem = 
 								(Microsoft.Office.Interop.Outlook.MailItemClass)
 								(MyApp.CreateItem(Microsoft.Office.Interop.Outlook.OlItemType.olMailItem));
-							ThisItem.To = mailR.To;
+							ThisItem.To = MyEmailAddr[0];
 							ThisItem.Subject = "Contact from ABI Member Directory";
 							ThisItem.Display(new object());
 						} 
@@ -488,7 +466,7 @@ namespace ABI
 						}
 
 						frmLoading.CloseForm();
-						this.FlashUI.SetVariable("FirmList",local_ds.GetXml().ToString());
+						this.FlashUI.SetVariable("FirmList",local_ds.GetXml());
 						local_ds.Comm_By_State.Clear();
 					}
 					catch{}
@@ -498,20 +476,19 @@ namespace ABI
 				case 8:
 					try
 					{
-						if(CheckForInternetConnection()==true)
+						if(CheckForInternetConnection())
 						{
 
-							if (e.args.ToString() == "CountFrom")
+							if (e.args == "CountFrom")
 							{
 								local_ds.MaxDate.Clear();
 								LAST_UPDATED_da.Fill(local_ds.MaxDate);
-								System.DateTime lastUpdated = 
-									System.Convert.ToDateTime(local_ds.MaxDate[0].LAST_UPDATED);
+								System.DateTime lastUpdated = local_ds.MaxDate[0].LAST_UPDATED;
 							
 
 								this.FlashUI.SetVariable("lastDate_str",lastUpdated.ToString());
 							}
-							else if (e.args.ToString() =="start")
+							else if (e.args =="start")
 							{
 								GetOnlineUpdate();
 							}
@@ -530,7 +507,7 @@ namespace ABI
 				case 9:
 					try
 					{
-						if (e.args.ToString() == "QUIT")
+						if (e.args == "QUIT")
 						{
 							Application.Exit();
 						}

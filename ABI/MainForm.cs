@@ -20,7 +20,6 @@ namespace ABI{
 		private System.Data.OleDb.OleDbDataAdapter ABI_COMMITTEES_da;
 		private local_ds local_ds;
 		private System.Data.OleDb.OleDbCommand oleDbSelectCommand2;
-		private System.Data.OleDb.OleDbCommand oleDbInsertCommand2;
 		private System.Data.OleDb.OleDbCommand oleDbSelectCommand1;
 		private System.Data.OleDb.OleDbCommand oleDbInsertCommand1;
 		private System.Data.OleDb.OleDbCommand oleDbUpdateCommand1;
@@ -35,7 +34,7 @@ namespace ABI{
 		private System.Data.OleDb.OleDbCommand oleDbDeleteCommand3;
 		private DataTable nameTbl = new DataTable("Names");
 		private DataTable tbl = new DataTable("MemberDetails");
-		private string cnixn = "AbiWorld2004Dir";
+		private string dbPassword = "AbiWorld2004Dir";
 		private bool exiting;
 
 		/// <summary>
@@ -54,8 +53,8 @@ namespace ABI{
 
 			// Maps every local_ds column as an attribute, so XML written from these tables holds
 			// each value as an attribute of its row.
-			foreach (System.Data.DataTable tbl1 in local_ds.Tables){
-				foreach (System.Data.DataColumn col in local_ds.Tables[tbl1.TableName].Columns){
+			foreach (System.Data.DataTable table in local_ds.Tables){
+				foreach (System.Data.DataColumn col in table.Columns){
 					col.ColumnMapping = MappingType.Attribute;
 				}
 			}
