@@ -1,7 +1,6 @@
 Imports System.Xml
 Imports System.IO
 Imports System.Data.SqlClient
-Imports System.Data.SqlDbType
 Imports System.Data.OleDb
 
 Public class XMLDB
@@ -23,14 +22,14 @@ Public class XMLDB
             Try
                 Dim myConnection As SqlClient.SqlConnection = New SqlConnection(ConnectToDB(DBPath))
                 Dim myDataAdapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(strSQL, myConnection)
-                Dim tableName As Object
+                Dim tableName As String
                 tableName = Trim$(strTable)
                 If (InStr(tableName, " ", CompareMethod.Binary) > 0) Then
-                    tableName = Left(CStr(tableName), InStr(tableName, " ", CompareMethod.Binary) - 1)
+                    tableName = Left(tableName, InStr(tableName, " ", CompareMethod.Binary) - 1)
                 End If
 
-                Dim ds As DataSet = New DataSet(CStr(tableName))
-                myDataAdapter.Fill(ds, CStr(tableName))
+                Dim ds As DataSet = New DataSet(tableName)
+                myDataAdapter.Fill(ds, tableName)
 
                 lRecCount = ds.Tables(0).Rows.Count
                 rv = ds.GetXml()
@@ -42,24 +41,24 @@ Public class XMLDB
             End Try
 
         Else
-            Dim tableName As Object
+            Dim tableName As String
             tableName = Trim$(strTable)
             If (InStr(tableName, " ", CompareMethod.Binary) > 0) Then
-                tableName = Left(CStr(tableName), InStr(tableName, " ", CompareMethod.Binary) - 1)
+                tableName = Left(tableName, InStr(tableName, " ", CompareMethod.Binary) - 1)
             End If
 
             If connType = 2 Then
                 Dim myConnection As OleDbConnection = New OleDbConnection(ConnectToDB(DBPath))
                 Dim myDataAdapter As OleDbDataAdapter = New OleDbDataAdapter(strSQL, myConnection)
-                Dim ds As DataSet = New DataSet(CStr(tableName))
-                myDataAdapter.Fill(ds, CStr(tableName))
+                Dim ds As DataSet = New DataSet(tableName)
+                myDataAdapter.Fill(ds, tableName)
                 lRecCount = ds.Tables(0).Rows.Count
                 rv = ds.GetXml()
             Else
                 Dim myConnection As SqlConnection = New SqlConnection(ConnectToDB(DBPath))
                 Dim myDataAdapter As SqlDataAdapter = New SqlDataAdapter(strSQL, myConnection)
-                Dim ds As DataSet = New DataSet(CStr(tableName))
-                myDataAdapter.Fill(ds, CStr(tableName))
+                Dim ds As DataSet = New DataSet(tableName)
+                myDataAdapter.Fill(ds, tableName)
                 lRecCount = ds.Tables(0).Rows.Count
                 rv = ds.GetXml()
             End If
@@ -90,7 +89,7 @@ Public class XMLDB
         Dim myConnection As SqlClient.SqlConnection
         myConnection = New SqlClient.SqlConnection(ConnectToDB(DBPath))
         Dim myDataAdapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(strSQL, myConnection)
-        Dim tableName As Object
+        Dim tableName As String
         If Trim$(strTableName) = "" Then
             tableName = Trim$(strTable)
         Else
@@ -98,11 +97,11 @@ Public class XMLDB
         End If
 
         If (InStr(tableName, " ", CompareMethod.Binary) > 0) Then
-            tableName = Left(CStr(tableName), InStr(tableName, " ", CompareMethod.Binary) - 1)
+            tableName = Left(tableName, InStr(tableName, " ", CompareMethod.Binary) - 1)
         End If
 
-        Dim ds As DataSet = New DataSet(CStr(tableName))
-        myDataAdapter.Fill(ds, CStr(tableName))
+        Dim ds As DataSet = New DataSet(tableName)
+        myDataAdapter.Fill(ds, tableName)
         lcount = ds.Tables(0).Rows.Count
 
         ds.WriteXml(sw, XmlWriteMode.WriteSchema)
@@ -247,7 +246,7 @@ Public class XMLDB
                 Dim da As SqlDataAdapter = New SqlDataAdapter()
                 cn.ConnectionString = ConnectToDB(DBPAth)
                 da.SelectCommand = New SqlCommand(strSQL, cn)
-                Dim XcmdBld As SqlCommandBuilder = New SqlCommandBuilder(da)
+                Dim cb As SqlCommandBuilder = New SqlCommandBuilder(da)
                 da.TableMappings.Add(strtable, strtable)
                 cn.Open()
                 da.Fill(ds, strtable)
@@ -270,26 +269,23 @@ Public class XMLDB
                 ColumnName = ""
                 Dim InnerText As String
                 InnerText = ""
-                Dim colVal, ColDataType, NewVal
+                Dim ColDataType, NewVal
 
                 For i = 0 To count - 1
                     ColumnName = NL.Item(i).Name
-                    strSQL = strSQL & ", " & ColumnName
                     InnerText = NL.Item(i).InnerText
                     ColDataType = ds.Tables(0).Columns(ColumnName).DataType
                     Try
                         If InnerText = "NULL" Then
                             NewVal = DBNull.Value
                         Else
-                            colVal = Convert.ChangeType(InnerText, ColDataType)
-                            NewVal = colVal
+                            NewVal = Convert.ChangeType(InnerText, ColDataType)
                         End If
                     Catch
                         If (ColDataType.FullName = System.Type.GetType("System.DateTime").FullName) Then
                             NewVal = DBNull.Value
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Guid").FullName) Then
-                            Dim g As Guid = New Guid(InnerText)
-                            NewVal = g
+                            NewVal = New Guid(InnerText)
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Double").FullName) Then
                             NewVal = DBNull.Value
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Decimal").FullName) Then
@@ -304,7 +300,6 @@ Public class XMLDB
                 Next
 
                 ds.Tables(0).Rows(0).EndEdit()
-                strSQL = ds.GetXml()
                 da.Update(ds, strtable)
                 cn.Close()
                 End Using
@@ -314,7 +309,7 @@ Public class XMLDB
                 Using cn As OleDbConnection = New OleDbConnection()
                 cn.ConnectionString = ConnectToDB(DBPAth)
                 da.SelectCommand = New OleDbCommand(strSQL, cn)
-                Dim XcmdBld As OleDbCommandBuilder = New OleDbCommandBuilder(da)
+                Dim cb As OleDbCommandBuilder = New OleDbCommandBuilder(da)
                 da.TableMappings.Add(strtable, strtable)
                 cn.Open()
                 da.Fill(ds, strtable)
@@ -337,11 +332,10 @@ Public class XMLDB
                 ColumnName = ""
                 Dim InnerText As String
                 InnerText = ""
-                Dim colVal, ColDataType, NewVal
+                Dim ColDataType, NewVal
 
                 For i = 0 To count - 1
                     ColumnName = NL.Item(i).Name
-                    strSQL = strSQL & ", " & ColumnName
                     InnerText = NL.Item(i).InnerText
                     ColDataType = ds.Tables(0).Columns(ColumnName).DataType
                     Try
@@ -350,15 +344,13 @@ Public class XMLDB
                         ElseIf InnerText = "" Then
                             NewVal = DBNull.Value
                         Else
-                            colVal = Convert.ChangeType(InnerText, ColDataType)
-                            NewVal = colVal
+                            NewVal = Convert.ChangeType(InnerText, ColDataType)
                         End If
                     Catch
                         If (ColDataType.FullName = System.Type.GetType("System.DateTime").FullName) Then
                             NewVal = DBNull.Value
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Guid").FullName) Then
-                            Dim g As Guid = New Guid(InnerText)
-                            NewVal = g
+                            NewVal = New Guid(InnerText)
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Double").FullName) Then
                             NewVal = DBNull.Value
                         ElseIf (ColDataType.FullName = System.Type.GetType("System.Decimal").FullName) Then
@@ -375,7 +367,6 @@ Public class XMLDB
                 Next
 
                 ds.Tables(0).Rows(0).EndEdit()
-                strSQL = ds.GetXml()
                 da.Update(ds, strtable)
                 cn.Close()
                 End Using
@@ -395,7 +386,7 @@ Public class XMLDB
             Dim strSQL As String
             Dim ins_command As String
             Dim ins_values As String
-            Dim i, count, colVal, ColDataType, NewVal
+            Dim i, count, ColDataType, NewVal
             Dim xml As XmlDocument = New XmlDocument
             Dim NL As XmlNodeList
             Dim ColumnName As String
@@ -415,7 +406,6 @@ Public class XMLDB
 
                 Dim cn As New SqlConnection
                 cn.ConnectionString = ConnectToDB(DBPath)
-                Dim tbl As New DataTable
                 Dim ds As New DataSet(strTableName)
                 Dim da As New SqlDataAdapter(strSQL, cn)
                 da.Fill(ds, strTableName)
@@ -430,13 +420,10 @@ Public class XMLDB
                     ColDataType = ds.Tables(0).Columns(ColumnName).DataType
 
                     Try
-                        colVal = Convert.ChangeType(InnerText, ColDataType)
-                        NewVal = colVal
+                        NewVal = Convert.ChangeType(InnerText, ColDataType)
                     Catch
                         If ColDataType.FullName = System.Type.GetType("System.Guid").FullName Then
-                            Dim g As Guid
-                            g = New Guid(InnerText)
-                            NewVal = g
+                            NewVal = New Guid(InnerText)
                         ElseIf ColDataType.FullName = System.Type.GetType("System.Boolean").FullName Then
                             NewVal = Boolean.FalseString
                         Else
@@ -483,13 +470,10 @@ Public class XMLDB
 
                         Try
 
-                            colVal = Convert.ChangeType(InnerText, ColDataType)
-                            NewVal = colVal
+                            NewVal = Convert.ChangeType(InnerText, ColDataType)
                         Catch
                             If ColDataType.FullName = System.Type.GetType("System.Guid").FullName Then
-                                Dim g As Guid
-                                g = New Guid(InnerText)
-                                NewVal = g
+                                NewVal = New Guid(InnerText)
                             ElseIf ColDataType.FullName = System.Type.GetType("System.Boolean").FullName Then
                                 NewVal = Boolean.FalseString
 
@@ -587,7 +571,6 @@ Public class XMLDB
     End Sub
 
     Public Shared Function DeleteRecord(ByVal strTableName As String, ByVal strWhere As String, Optional ByVal connType As Integer = 1, Optional ByVal DBPAth As String = "") As Integer
-        Dim xml As XmlDocument = New XmlDocument
         Dim rowsdeleted As Integer
 
         Dim strSQL As String
@@ -612,16 +595,14 @@ Public class XMLDB
         Else
 
             Dim cn As OleDbConnection = New OleDbConnection(ConnectToDB(DBPAth))
-            Dim tblNew As New DataTable
-            Dim collaborationCardData As New DataSet(strTableName)
+            Dim tableData As New DataSet(strTableName)
             Dim da As New OleDbDataAdapter(strSQL, cn)
-            da.Fill(collaborationCardData, strTableName)
+            da.Fill(tableData, strTableName)
             Dim cb As OleDbCommandBuilder = New OleDbCommandBuilder(da)
 
 
-            Dim rowss As DataRowCollection = collaborationCardData.Tables(0).Rows
-            For Each rowDel As DataRow In rowss : rowDel.Delete() : Next
-            rowsdeleted = da.Update(collaborationCardData, strTableName)
+            For Each rowDel As DataRow In tableData.Tables(0).Rows : rowDel.Delete() : Next
+            rowsdeleted = da.Update(tableData, strTableName)
 
         End If
         Return rowsdeleted
@@ -636,12 +617,12 @@ Public class XMLDB
             Dim cn As New SqlConnection
             cn.ConnectionString = ConnectToDB(DBPAth)
             Dim tblNew As New DataTable
-            Dim collaborationCardData As New DataSet(strTableName)
+            Dim tableData As New DataSet(strTableName)
             Dim da As New SqlDataAdapter(strSQL, cn)
             Dim da1 As New SqlDataAdapter(strSQL, cn)
             Dim newds As New DataSet
-            da.Fill(collaborationCardData, strTableName)
-            tblNew = collaborationCardData.Tables(0).Clone
+            da.Fill(tableData, strTableName)
+            tblNew = tableData.Tables(0).Clone
             newds.Tables.Add(tblNew)
             da1.Fill(newds, strTableName)
             rtnStr = newds.GetXml()
@@ -651,12 +632,12 @@ Public class XMLDB
             Dim cn As New OleDbConnection
             cn.ConnectionString = ConnectToDB(DBPAth)
             Dim tblNew As New DataTable
-            Dim collaborationCardData As New DataSet(strTableName)
+            Dim tableData As New DataSet(strTableName)
             Dim da As New OleDbDataAdapter(strSQL, cn)
             Dim da1 As New OleDbDataAdapter(strSQL, cn)
             Dim newds As New DataSet
-            da.Fill(collaborationCardData, strTableName)
-            tblNew = collaborationCardData.Tables(0).Clone
+            da.Fill(tableData, strTableName)
+            tblNew = tableData.Tables(0).Clone
             newds.Tables.Add(tblNew)
             da1.Fill(newds, strTableName)
             rtnStr = newds.GetXml()
@@ -688,7 +669,7 @@ Public class XMLDB
                 Dim da As SqlDataAdapter = New SqlDataAdapter()
                 cn.ConnectionString = ConnectToDB(DBPAth)
                 da.SelectCommand = New SqlCommand(strSQL, cn)
-                Dim XcmdBld As SqlCommandBuilder = New SqlCommandBuilder(da)
+                Dim cb As SqlCommandBuilder = New SqlCommandBuilder(da)
                 da.TableMappings.Add(strtable, strtable)
                 cn.Open()
                 da.Fill(ds, strtable)
@@ -712,26 +693,23 @@ Public class XMLDB
                     ColumnName = ""
                     Dim InnerText As String
                     InnerText = ""
-                    Dim colVal, ColDataType, NewVal
+                    Dim ColDataType, NewVal
 
                     For j = 0 To count - 1
                         ColumnName = NL.Item(j).Name
-                        strSQL = strSQL & ", " & ColumnName
                         InnerText = NL.Item(j).InnerText
                         ColDataType = ds.Tables(0).Columns(ColumnName).DataType
                         Try
                             If InnerText = "NULL" Then
                                 NewVal = DBNull.Value
                             Else
-                                colVal = Convert.ChangeType(InnerText, ColDataType)
-                                NewVal = colVal
+                                NewVal = Convert.ChangeType(InnerText, ColDataType)
                             End If
                         Catch
                             If (ColDataType.FullName = System.Type.GetType("System.DateTime").FullName) Then
                                 NewVal = DBNull.Value
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Guid").FullName) Then
-                                Dim g As Guid = New Guid(InnerText)
-                                NewVal = g
+                                NewVal = New Guid(InnerText)
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Double").FullName) Then
                                 NewVal = DBNull.Value
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Decimal").FullName) Then
@@ -746,7 +724,6 @@ Public class XMLDB
                     Next
 
                     ds.Tables(0).Rows(i).EndEdit()
-                    strSQL = ds.GetXml()
                     da.Update(ds, strtable)
                     cn.Close()
                 Next
@@ -758,7 +735,7 @@ Public class XMLDB
                 Using cn As OleDbConnection = New OleDbConnection()
                 cn.ConnectionString = ConnectToDB(DBPAth)
                 da.SelectCommand = New OleDbCommand(strSQL, cn)
-                Dim XcmdBld As OleDbCommandBuilder = New OleDbCommandBuilder(da)
+                Dim cb As OleDbCommandBuilder = New OleDbCommandBuilder(da)
                 da.TableMappings.Add(strtable, strtable)
                 cn.Open()
                 da.Fill(ds, strtable)
@@ -782,26 +759,23 @@ Public class XMLDB
                     ColumnName = ""
                     Dim InnerText As String
                     InnerText = ""
-                    Dim colVal, ColDataType, NewVal
+                    Dim ColDataType, NewVal
 
                     For j = 0 To count - 1
                         ColumnName = NL.Item(j).Name
-                        strSQL = strSQL & ", " & ColumnName
                         InnerText = NL.Item(j).InnerText
                         ColDataType = ds.Tables(0).Columns(ColumnName).DataType
                         Try
                             If InnerText = "NULL" Then
                                 NewVal = DBNull.Value
                             Else
-                                colVal = Convert.ChangeType(InnerText, ColDataType)
-                                NewVal = colVal
+                                NewVal = Convert.ChangeType(InnerText, ColDataType)
                             End If
                         Catch
                             If (ColDataType.FullName = System.Type.GetType("System.DateTime").FullName) Then
                                 NewVal = DBNull.Value
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Guid").FullName) Then
-                                Dim g As Guid = New Guid(InnerText)
-                                NewVal = g
+                                NewVal = New Guid(InnerText)
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Double").FullName) Then
                                 NewVal = DBNull.Value
                             ElseIf (ColDataType.FullName = System.Type.GetType("System.Decimal").FullName) Then
@@ -816,7 +790,6 @@ Public class XMLDB
                     Next
 
                     ds.Tables(0).Rows(i).EndEdit()
-                    strSQL = ds.GetXml()
                     da.Update(ds, strtable)
                     cn.Close()
                 Next
