@@ -13,11 +13,9 @@ Public Class libXMLFunctions
     ''' "&lt;tbl&gt;&lt;tbl&gt;&lt;Name&gt;x&lt;/Name&gt;&lt;/tbl&gt;&lt;/tbl&gt;".
     ''' </summary>
     Public Shared Function puttxtinxml(ByVal lxmlstr As String, ByVal lelement As String, ByVal lcontents As String) As String
-        Dim ldstr As String
         Dim lxsl As String
 
         Dim xmlnodelist1 As XmlNodeList
-        Dim xmlnode1 As XmlNode
 
         Dim xmldoc1 As New XmlDocument
 
@@ -29,25 +27,20 @@ Public Class libXMLFunctions
 
         xmldoc1.LoadXml(lxmlstr)
 
-        ldstr = xmldoc1.OuterXml
         xmlnodelist1 = xmldoc1.SelectNodes(lxsl)
 
         If xmlnodelist1.Count = 0 Then
             xmlnodelist1 = xmldoc1.SelectNodes("/*/*")
-            xmlnode1 = xmldoc1.DocumentElement
             Dim xmlelement1 As XmlElement
             xmlelement1 = xmldoc1.CreateElement(lelement)
             xmlnodelist1.Item(0).AppendChild(xmlelement1)
-            ldstr = xmldoc1.OuterXml
             xmlnodelist1 = xmldoc1.SelectNodes(lxsl)
-            ldstr = xmlnodelist1.Item(0).OuterXml
 
         End If
 
         ' Setting InnerText replaces any child elements the match already had.
         xmlnodelist1.Item(0).InnerText = lcontents
         puttxtinxml = xmldoc1.OuterXml
-        Exit Function
 
     End Function
 
@@ -63,8 +56,7 @@ Public Class libXMLFunctions
 
         xmlnodelist1 = xmldoc1.SelectNodes(lxsl)
 
-        Dim ntmp As String = xmlnodelist1.Count
-        Return CInt(ntmp)
+        Return xmlnodelist1.Count
 
     End Function
 
@@ -86,7 +78,7 @@ Public Class libXMLFunctions
         lxsl = CreateXSLUpper(lElement)
 
         xmlnodelist1 = xmldoc1.SelectNodes(lxsl)
-        If xmlnodelist1.Count > (0 + lnumber - 1) Then
+        If xmlnodelist1.Count > lnumber - 1 Then
             getTxtfromXML = xmlnodelist1.Item(lnumber - 1).InnerText
         Else
             getTxtfromXML = ""
@@ -117,7 +109,7 @@ Public Class libXMLFunctions
     End Function
 
     Shared Function CreateXSLUpper(ByVal lElement As String) As String
-        Dim lxsl As Object
+        Dim lxsl As String
 
         ' "name" builds a test against "NAME", so Name, NAME and name all match at any depth;
         ' name() includes any prefix.
@@ -125,7 +117,7 @@ Public Class libXMLFunctions
         CreateXSLUpper = lxsl
     End Function
     Shared Function CreateXSLUpperForNode(ByVal lElement As String) As String
-        Dim lxsl As Object
+        Dim lxsl As String
 
         ' Relative path: only direct children of the given node match.
         lxsl = "./*[translate(name(),'abcdefghijklmnopqrstuvwxyz','ABCDEFGHIJKLMNOPQRSTUVWXYZ')='" + UCase(lElement) + "']"
@@ -199,9 +191,9 @@ Public Class libXMLFunctions
     End Function
 
     Public Shared Function InsertIntoXML(ByRef oDOM As XmlDocument, ByVal sParentElement As String, ByVal sName As String, ByVal sValue As String, Optional ByVal lParentPosition As Long = 0) As XmlDocument
-        Dim xmlnode1 As XmlDocument
+        Dim oResult As XmlDocument
         If Trim(sName) = "" Or sName Is Nothing Then
-            xmlnode1 = InsertIntoXML(oDOM, sParentElement, sValue, lParentPosition)
+            oResult = InsertIntoXML(oDOM, sParentElement, sValue, lParentPosition)
         Else
             Dim oChild = oDOM.CreateElement((System.Xml.XmlConvert.EncodeName(sName)))
 
@@ -230,9 +222,9 @@ Public Class libXMLFunctions
 
             End If
             ' a Nothing value adds the element empty
-            xmlnode1 = InsertIntoXML(oDOM, sParentElement, oChild, lParentPosition)
+            oResult = InsertIntoXML(oDOM, sParentElement, oChild, lParentPosition)
         End If
-        Return xmlnode1
+        Return oResult
 
     End Function
 
