@@ -93,8 +93,8 @@ Public Class libHTML
 
     Public Shared Function addDropDownList(ByVal id As String, ByVal selectedValue As String, ByVal AutoPostBack As Boolean, ByVal firstRow As String, ByVal keyval As String, ByVal text As String, ByVal value As String, ByVal Table As String, ByVal Where As String) As DropDownList
         Dim myDropDownList As New DropDownList
-        Dim sAddName As String
-        Dim AddName As XmlNode
+        Dim sFields As String
+        Dim oRow As XmlNode
         Dim xmlEdit As New XmlDocument
         Dim sText, sValue, xmlstr As String
         Dim i, iFound As Long
@@ -108,7 +108,7 @@ Public Class libHTML
         tmpstr(2) = value
         tmpstr(3) = ", "
         tmpstr(4) = text
-        sAddName = Join(tmpstr, "")
+        sFields = Join(tmpstr, "")
 
         ' With an empty Where the filter is " Deleted =0"; otherwise it becomes, for example,
         ' "Type=2 AND  Deleted =0".
@@ -116,7 +116,7 @@ Public Class libHTML
             Where = Where & " AND "
         End If
         Where = Where & " Deleted =" & CByte(0)
-        xmlstr = XMLDB.ReadfromDB(Table, sAddName, Where, text, False, iFound, "", "", "", 1, "")
+        xmlstr = XMLDB.ReadfromDB(Table, sFields, Where, text, False, iFound, "", "", "", 1, "")
         xmlEdit.LoadXml(xmlstr)
 
         myDropDownList.ID = id
@@ -129,9 +129,9 @@ Public Class libHTML
         ' the first node; one keyval per row and rows as direct children are assumed.
         counter = libXMLFunctions.getNodeCount(xmlstr, keyval)
         For i = 1 To counter
-            AddName = libXMLFunctions.GetNodeFromXMLDoc(xmlEdit, i - 1)
-            sValue = libXMLFunctions.GetTxtFromXMLNode(AddName, value)
-            sText = libXMLFunctions.GetTxtFromXMLNode(AddName, text)
+            oRow = libXMLFunctions.GetNodeFromXMLDoc(xmlEdit, i - 1)
+            sValue = libXMLFunctions.GetTxtFromXMLNode(oRow, value)
+            sText = libXMLFunctions.GetTxtFromXMLNode(oRow, text)
             myDropDownList.Items.Add(New ListItem(sText, sValue))
         Next
 
@@ -149,8 +149,8 @@ Public Class libHTML
     ''' </summary>
     Public Shared Function addListBox(ByVal id As String, ByVal selectedValues As String, ByVal AutoPostBack As Boolean, ByVal firstRow As String, ByVal keyval As String, ByVal text As String, ByVal value As String, ByVal Table As String, ByVal Where As String) As ListBox
         Dim myListBox As New ListBox
-        Dim sAddName As String
-        Dim AddName As XmlNode
+        Dim sFields As String
+        Dim oRow As XmlNode
         Dim xmlEdit As New XmlDocument
         Dim sText, sValue, xmlstr As String
         Dim i, iFound As Long
@@ -163,13 +163,13 @@ Public Class libHTML
         tmpstr(2) = value
         tmpstr(3) = ", "
         tmpstr(4) = text
-        sAddName = Join(tmpstr, "")
+        sFields = Join(tmpstr, "")
 
         If Where <> "" Then
             Where = Where & " AND "
         End If
         Where = Where & " Deleted =" & CByte(0)
-        xmlstr = XMLDB.ReadfromDB(Table, sAddName, Where, text, False, iFound, "", "", "", 1, "")
+        xmlstr = XMLDB.ReadfromDB(Table, sFields, Where, text, False, iFound, "", "", "", 1, "")
         xmlEdit.LoadXml(xmlstr)
 
         myListBox.ID = id
@@ -184,9 +184,9 @@ Public Class libHTML
         End If
         counter = libXMLFunctions.getNodeCount(xmlstr, keyval)
         For i = 1 To counter
-            AddName = libXMLFunctions.GetNodeFromXMLDoc(xmlEdit, i - 1)
-            sValue = libXMLFunctions.GetTxtFromXMLNode(AddName, value)
-            sText = libXMLFunctions.GetTxtFromXMLNode(AddName, text)
+            oRow = libXMLFunctions.GetNodeFromXMLDoc(xmlEdit, i - 1)
+            sValue = libXMLFunctions.GetTxtFromXMLNode(oRow, value)
+            sText = libXMLFunctions.GetTxtFromXMLNode(oRow, text)
             myListBox.Items.Add(New ListItem(sText, sValue))
             If selectedValues <> "" Then
                 If Array.IndexOf(selectarr, sValue) > -1 Then
@@ -216,9 +216,7 @@ Public Class libHTML
     End Function
 
     Shared Function AddTextBox(ByVal ID As String, ByVal Text As String, Optional ByVal CssClass As String = "formelementsmed") As TextBox
-        ' Declared As Object, so the members below are bound late and a misspelt member name fails
-        ' only at run time.
-        Dim myTextBox As Object = New TextBox()
+        Dim myTextBox As New TextBox()
         myTextBox.ID = ID
         myTextBox.Wrap = True
         myTextBox.CssClass = CssClass
@@ -227,7 +225,7 @@ Public Class libHTML
         ' A CssClass of "0" hides the box; it keeps its ID and Text in the control tree but is not
         ' rendered.
         If CssClass = "0" Then
-            myTextBox.visible = False
+            myTextBox.Visible = False
         End If
 
         Return myTextBox
@@ -278,14 +276,13 @@ Public Class libHTML
     ''' draw it.
     ''' </summary>
     Public Shared Function AddBlankCell() As TableCell
-        Dim myLabel As New TableCell
-        myLabel.HorizontalAlign = HorizontalAlign.Center
-        myLabel.BorderStyle = BorderStyle.None
+        Dim cell As New TableCell
+        cell.HorizontalAlign = HorizontalAlign.Center
+        cell.BorderStyle = BorderStyle.None
 
-        Unit.Point(0)
-        myLabel.Controls.Add(libHTML.TEXT("&nbsp;"))
+        cell.Controls.Add(libHTML.TEXT("&nbsp;"))
 
-        Return myLabel
+        Return cell
     End Function
 
     ' A blank row to insert between groups
@@ -338,7 +335,6 @@ Public Class libHTML
         oHeadercell.BorderStyle = BorderStyle.None
         oHeadercell.ColumnSpan = Colspan
         oHeadercell.RowSpan = RowSpan
-        Unit.Point(0)
         oHeadercell.Wrap = False
         Return oHeadercell
     End Function
