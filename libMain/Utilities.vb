@@ -104,7 +104,6 @@ Public Class Utilities
             End If
         Else 'Make money look pretty for the user
             If Trim(strVal) <> "" And IsNumeric(Trim(strVal)) = True Then
-                strRet = Trim(strVal)
                 ' FormatCurrency follows the current culture with two decimals. For example,
                 ' 1234.5 becomes $1,234.50 under en-US.
                 strRet = FormatCurrency(CDec(strVal), 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
@@ -269,28 +268,28 @@ Public Class Utilities
     Public Shared Function FormatCSZ(ByVal City, ByVal state, ByVal zip) As String
         Dim result As String
 
-        Dim ErrValue As String
+        Dim formatted As String
 
         Try
 
             If Len(Trim(City)) > 0 Then
-                ErrValue = City & ", "
+                formatted = City & ", "
             End If
 
             If Len(Trim(state)) > 0 Then
                 ' Two spaces go between the state and the zip. For example, "Springfield", "IL",
                 ' "62701" gives "Springfield, IL  62701" followed by CrLf.
-                ErrValue = ErrValue & state & "  "
+                formatted = formatted & state & "  "
             End If
 
             If Len(Trim(zip)) > 0 Then
-                ErrValue = ErrValue & zip
+                formatted = formatted & zip
             End If
 
             ' A CrLf is always appended, so all-blank input returns just the line break.
-            ErrValue = ErrValue & vbCrLf
+            formatted = formatted & vbCrLf
 
-            result = ErrValue
+            result = formatted
 
         Catch ex As System.Exception
             GoTo Error2
@@ -302,25 +301,25 @@ Error2:
 
     Public Shared Function FormatPhone(ByVal Area As String, ByVal Val1 As String, ByVal Val2 As String) As String
         Dim result As String
-        Dim ErrValue As String
+        Dim formatted As String
 
         Try
 
             If Trim(Area) <> "" Then
-                ErrValue = "(" & Trim(Area) & ") "
+                formatted = "(" & Trim(Area) & ") "
             End If
 
             If Trim(Val1) <> "" Then
                 ' The dash is added whenever Val1 is present. For example, "555", "123", "4567"
                 ' gives "(555) 123-4567". If all parts are blank, the result is Nothing.
-                ErrValue = ErrValue & Val1 & "-"
+                formatted = formatted & Val1 & "-"
             End If
 
             If Trim(Val2) <> "" Then
-                ErrValue = ErrValue & Val2
+                formatted = formatted & Val2
             End If
 
-            result = ErrValue
+            result = formatted
 
         Catch ex As System.Exception
             GoTo Error2

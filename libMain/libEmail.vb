@@ -7,27 +7,26 @@ Public Class libEmail
     ''' </summary>
     Public Shared Function sendMessage(ByVal strFrom As String, ByVal strTo As String, ByVal strSubject As String, ByVal strBody As String) As Boolean
         Try
-            Dim link As New MailMessage
+            Dim mail As New MailMessage
 
             'SMTP Server
             Dim svr As String = System.Configuration.ConfigurationSettings.AppSettings("SmtpServer")
 
-            link.From = strFrom
-            link.To = strTo
-            link.Body = strBody
-            link.BodyFormat = MailFormat.Html
-            link.Subject = strSubject
+            mail.From = strFrom
+            mail.To = strTo
+            mail.Body = strBody
+            mail.BodyFormat = MailFormat.Html
+            mail.Subject = strSubject
             ' CDO values: sendusing 2 sends through a network SMTP server, and smtpauthenticate 1
             ' selects basic authentication.
-            link.Fields("http://schemas.microsoft.com/cdo/configuration/sendusing") = 2
-            link.Fields("http://schemas.microsoft.com/cdo/configuration/smtpserver") = svr
-            link.Fields("http://schemas.microsoft.com/cdo/configuration/smtpauthenticate") = 1
-            link.Fields("http://schemas.microsoft.com/cdo/configuration/sendusername") = "YOUR_SMTP_USERNAME"
-            link.Fields("http://schemas.microsoft.com/cdo/configuration/sendpassword") = "YOUR_SMTP_PASSWORD"
+            mail.Fields("http://schemas.microsoft.com/cdo/configuration/sendusing") = 2
+            mail.Fields("http://schemas.microsoft.com/cdo/configuration/smtpserver") = svr
+            mail.Fields("http://schemas.microsoft.com/cdo/configuration/smtpauthenticate") = 1
+            mail.Fields("http://schemas.microsoft.com/cdo/configuration/sendusername") = "YOUR_SMTP_USERNAME"
+            mail.Fields("http://schemas.microsoft.com/cdo/configuration/sendpassword") = "YOUR_SMTP_PASSWORD"
 
             SmtpMail.SmtpServer = svr
-            SmtpMail.Send(link)
-            Dim boSendMail As Boolean = True
+            SmtpMail.Send(mail)
             Return True
         Catch ex As Exception
             Return False
