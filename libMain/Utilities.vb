@@ -218,8 +218,8 @@ Public Class Utilities
             lNumWipes = 1
         End If
         ' The cap keeps every pass index within a Byte, because b(i) = i would overflow past 255.
-        If lNumWipes > 255 Then
-            lNumWipes = 255
+        If lNumWipes > Byte.MaxValue Then
+            lNumWipes = Byte.MaxValue
         End If
 
 
@@ -400,7 +400,7 @@ Public Class libSecurity
                 Do
                     Try
                         'Check for 10 second timeout
-                        If Math.Floor((dtCurrTime.Ticks - dtStartTime.Ticks) / 10000000) > 10 Then
+                        If Math.Floor((dtCurrTime.Ticks - dtStartTime.Ticks) / TimeSpan.TicksPerSecond) > 10 Then
                             Throw New Exception(sTimeoutMsg)
                         End If
 

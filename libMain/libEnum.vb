@@ -1,7 +1,6 @@
 Public Class libEnum
     ''' <summary>
-    ''' Stored as a Byte: True is 1 and False is 0, the same value written as CByte(0) in the
-    ''' Deleted filters.
+    ''' Stored as a Byte: True is 1 and False is 0; libHTML's Deleted filters ask for False.
     ''' </summary>
     Public Enum CMSBoolean As Byte
         [True] = 1

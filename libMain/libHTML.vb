@@ -115,7 +115,7 @@ Public Class libHTML
         If Where <> "" Then
             Where = Where & " AND "
         End If
-        Where = Where & " Deleted =" & CByte(0)
+        Where = Where & " Deleted =" & libEnum.CMSBoolean.False
         xmlstr = XMLDB.ReadfromDB(Table, sFields, Where, text, False, iFound, "", "", "", 1, "")
         xmlEdit.LoadXml(xmlstr)
 
@@ -168,7 +168,7 @@ Public Class libHTML
         If Where <> "" Then
             Where = Where & " AND "
         End If
-        Where = Where & " Deleted =" & CByte(0)
+        Where = Where & " Deleted =" & libEnum.CMSBoolean.False
         xmlstr = XMLDB.ReadfromDB(Table, sFields, Where, text, False, iFound, "", "", "", 1, "")
         xmlEdit.LoadXml(xmlstr)
 
